@@ -74,7 +74,7 @@ Public Class frmDetached
         Dim ReturnVal As Integer = GetSystemMenu(Me.Handle.ToInt32, False)
 
         ' Add seperator and option
-        AppendMenu(ReturnVal, MF_SEPERATOR, 0, Nothing)
+        AppendMenu(ReturnVal, MF_SEPERATOR, 0, "")
         ' The IDs 1000 to 1004 given here are the values WndProc matches in WParam, so both places
         ' must change together.
         AppendMenu(ReturnVal, 0, 1000, "(Re)Attach to BrimeRen Remote Desktops")
@@ -82,11 +82,11 @@ Public Class frmDetached
         ' cast Controls(0).Controls(0) to RemoteDesktop.
         If intImageIndex = 3 Then       ' VNC connection
             ' Add seperator and option
-            AppendMenu(ReturnVal, MF_SEPERATOR, 0, Nothing)
+            AppendMenu(ReturnVal, MF_SEPERATOR, 0, "")
             AppendMenu(ReturnVal, 0, 1001, "Send Ctrl+Alt+Del")
             AppendMenu(ReturnVal, 0, 1002, "Send Ctrl+Esc")
             AppendMenu(ReturnVal, 0, 1003, "Send Alt+F4")
-            AppendMenu(ReturnVal, MF_SEPERATOR, 0, Nothing)
+            AppendMenu(ReturnVal, MF_SEPERATOR, 0, "")
             AppendMenu(ReturnVal, 0, 1004, "Refresh Screen")
         End If
 

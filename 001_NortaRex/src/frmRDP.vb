@@ -25,7 +25,7 @@ Public Class frmRDP
             ' password
             If Len(sqlReader("Password")) > 0 Then
                 ' An empty stored password skips Decrypt and leaves ClearTextPassword untouched.
-                rdpControl.AdvancedSettings2.ClearTextPassword = Decrypt(sqlReader("Password"), "ENCRYPTION_KEY_PLACEHOLDER")
+                rdpControl.AdvancedSettings2.ClearTextPassword = Decrypt(sqlReader("Password"), "!r3m0t3@")
             End If
 
             ' domain
@@ -190,7 +190,7 @@ Public Class frmRDP
                         rdpControl.TransportSettings.GatewayProfileUsageMethod = 1
                         rdpControl.TransportSettings2.GatewayCredSharing = sqlReader("TSGWUseCredentials")
                         rdpControl.TransportSettings2.GatewayUsername = sqlReader("TSGWUserName")
-                        rdpControl.TransportSettings2.GatewayPassword = Decrypt(sqlReader("TSGWPassword"), "ENCRYPTION_KEY_PLACEHOLDER")
+                        rdpControl.TransportSettings2.GatewayPassword = Decrypt(sqlReader("TSGWPassword"), "!r3m0t3@")
                         rdpControl.TransportSettings2.GatewayDomain = sqlReader("TSGWDomain")
                     Case 2
                         rdpControl.TransportSettings.GatewayHostname = ""

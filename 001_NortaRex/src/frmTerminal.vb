@@ -72,7 +72,7 @@ Public Class frmTerminal
 
             If Not IsDBNull(sqlReader.Item("Password")) Then
                 If Len(sqlReader.Item("Password")) > 0 Then
-                    strPassword = "-pw " & Decrypt(sqlReader.Item("Password"), "YOUR_ENCRYPTION_KEY")
+                    strPassword = "-pw " & Decrypt(sqlReader.Item("Password"), "!r3m0t3@")
                 End If
             End If
 

@@ -30,7 +30,7 @@ Partial Public Class frmVNC
             strComputer = sqlReader.Item("Computer")
 
             If Len(sqlReader.Item("Password")) > 0 Then
-                strPassword = Decrypt(sqlReader.Item("Password"), "<ENCRYPTION_KEY>")
+                strPassword = Decrypt(sqlReader.Item("Password"), "!r3m0t3@")
                 ' GetPassword is hooked only when a stored password exists.
                 Me.vncControl.GetPassword = AddressOf returnVNCPassword
             End If

@@ -42,7 +42,7 @@ Public Class frmVNCProperties
             txtComputer.Text = sqlReader.Item("Computer")
             ' An empty stored password is left empty, because Save only encrypts a non-empty one.
             If Len(sqlReader.Item("Password")) > 0 Then
-                strProtected = Decrypt(sqlReader.Item("Password"), "ENCRYPTION_KEY_PLACEHOLDER")
+                strProtected = Decrypt(sqlReader.Item("Password"), "!r3m0t3@")
                 txtPassword.Text = strProtected
             End If
             nudVNCPort.Value = sqlReader.Item("VNCPort")
@@ -140,7 +140,7 @@ Public Class frmVNCProperties
         ' An empty password is stored as an empty string, unencrypted, so Load can skip decrypting
         ' it.
         If txtPassword.Text.Length > 0 Then
-            strProtected = Encrypt(txtPassword.Text, "ENCRYPTION_KEY_PLACEHOLDER")
+            strProtected = Encrypt(txtPassword.Text, "!r3m0t3@")
         End If
         If openDatabase() Then
             If intKey = 0 Then

@@ -14,7 +14,7 @@ Public Class modWoL
 
     Private Shared Sub WakeUpConect(ByVal client As UdpClient)
         'Reconnects...
-        client.Connect(IPAddress.Broadcast, 40000)
+        client.Connect(IPAddress.Parse(My.Settings.WoLAddress), 40000)
     End Sub
 
     Private Shared Sub SubmitWOLPacket(ByVal client As UdpClient, ByVal packet() As Byte)

@@ -71,8 +71,9 @@ Public Class frmMain
                         ' Session key names store spaces as %20. The list shows them with spaces,
                         ' and the finish step turns them back to rebuild the key name.
                         friendlyName = Replace(sessionName, "%20", " ")
-                        ' The built-in defaults entry is never offered for import.
-                        If friendlyName <> "Default Settings" Then
+                        ' The built-in defaults entry is never offered for import (key names
+                        ' ignore case; Mono's registry keeps them in lower case).
+                        If StrComp(friendlyName, "Default Settings", CompareMethod.Text) <> 0 Then
                             itmPutty = Me.lvwPuTTY.Items.Add(friendlyName)
                         End If
                     Next
@@ -163,7 +164,7 @@ Public Class frmMain
                                 ' empty, so that entry is imported with no password instead of
                                 ' stopping the import.
                                 If strPassword.Length > 0 Then
-                                    Encrypt(strPassword, "!r3m0t3@")
+                                    strPassword = Encrypt(strPassword, "!r3m0t3@")
                                 End If
 
                                 ' Only the fields below come from the source row. Every other
@@ -362,6 +363,12 @@ Public Class frmMain
                 cmdPrevious.Enabled = False
                 cmdNextFinish.Enabled = True
                 intPage = 1
+            Case 5 ' On PuTTY destination page
+                fraDestination.Visible = False
+                fraPuTTY.Visible = True
+                cmdNextFinish.Text = "Next"
+                cmdNextFinish.Enabled = True
+                intPage = 4
         End Select
 
     End Sub

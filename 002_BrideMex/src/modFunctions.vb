@@ -20,7 +20,7 @@ Module modFunctions
         Try
             cnnDB.ConnectionString = "Data Source=" & _
                                      Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _
-                                     "\BrimeRen Remote Desktops\Connections.sdf;Password=<connections-db-password>"
+                                     "\BrimeRen Remote Desktops\Connections.sdf;Password=YOUR_DATABASE_PASSWORD"
             cnnDB.Open()
             Return True
         Catch ex As Exception
@@ -32,7 +32,7 @@ Module modFunctions
     End Function
     Public Function Encrypt(ByVal strText As String, ByVal strEncrKey As String) As String
         Dim byKey() As Byte
-        Dim IV() As Byte = {&H12, &H34, &H56, &H78, &H90, &HAB, &HCD, &HEF}
+        Dim IV() As Byte = {&H7C, &H2F, &H16, &H1B, &H99, &H82, &HF1, &HF2}
         Try
             byKey = System.Text.Encoding.UTF8.GetBytes(Left(strEncrKey, 8))
             Dim inputByteArray() As Byte = Encoding.UTF8.GetBytes(strText)

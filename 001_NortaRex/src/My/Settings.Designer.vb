@@ -43,6 +43,174 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")> _
+        Public Property DetachedX() As Integer
+            Get
+                Return CType(Me("DetachedX"), Integer)
+            End Get
+            Set(ByVal value As Integer)
+                Me("DetachedX") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")> _
+        Public Property DetachedY() As Integer
+            Get
+                Return CType(Me("DetachedY"), Integer)
+            End Get
+            Set(ByVal value As Integer)
+                Me("DetachedY") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("False")> _
+        Public Property ExpandAll() As Boolean
+            Get
+                Return CType(Me("ExpandAll"), Boolean)
+            End Get
+            Set(ByVal value As Boolean)
+                Me("ExpandAll") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("1")> _
+        Public Property Pings() As Integer
+            Get
+                Return CType(Me("Pings"), Integer)
+            End Get
+            Set(ByVal value As Integer)
+                Me("Pings") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("True")> _
+        Public Property RequirePing() As Boolean
+            Get
+                Return CType(Me("RequirePing"), Boolean)
+            End Get
+            Set(ByVal value As Boolean)
+                Me("RequirePing") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")> _
+        Public Property MainX() As Integer
+            Get
+                Return CType(Me("MainX"), Integer)
+            End Get
+            Set(ByVal value As Integer)
+                Me("MainX") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")> _
+        Public Property MainY() As Integer
+            Get
+                Return CType(Me("MainY"), Integer)
+            End Get
+            Set(ByVal value As Integer)
+                Me("MainY") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("933")> _
+        Public Property MainWidth() As Integer
+            Get
+                Return CType(Me("MainWidth"), Integer)
+            End Get
+            Set(ByVal value As Integer)
+                Me("MainWidth") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("702")> _
+        Public Property MainHeight() As Integer
+            Get
+                Return CType(Me("MainHeight"), Integer)
+            End Get
+            Set(ByVal value As Integer)
+                Me("MainHeight") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("True")> _
+        Public Property ShowToolbar() As Boolean
+            Get
+                Return CType(Me("ShowToolbar"), Boolean)
+            End Get
+            Set(ByVal value As Boolean)
+                Me("ShowToolbar") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")> _
+        Public Property TabAlignment() As Integer
+            Get
+                Return CType(Me("TabAlignment"), Integer)
+            End Get
+            Set(ByVal value As Integer)
+                Me("TabAlignment") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+        Public Property MasterPassword() As String
+            Get
+                Return CType(Me("MasterPassword"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("MasterPassword") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://example.com/")> _
+        Public Property Website() As String
+            Get
+                Return CType(Me("Website"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("Website") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("255.255.255.255")> _
+        Public Property WoLAddress() As String
+            Get
+                Return CType(Me("WoLAddress"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("WoLAddress") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
