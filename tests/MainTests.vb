@@ -223,8 +223,11 @@ Public Class MainTests
         NortaRex.modGlobal.bolLoggedIn = False
         Support.OnDialog(Sub(frmLogin)
                              Support.OnDialog(Reply(DialogResult.OK))
-                             Answer("wrong")(frmLogin)
-                             frmLogin.CancelButton.PerformClick()
+                             ' Posted, since the dialog timer doesn't tick again until this handler returns.
+                             frmLogin.BeginInvoke(New MethodInvoker(Sub()
+                                                                        Answer("wrong")(frmLogin)
+                                                                        frmLogin.CancelButton.PerformClick()
+                                                                    End Sub))
                          End Sub)
         frm = Support.StartMain()
         Assert.Equal("BrimeRen Remote Desktops - Exclamation:|The Master Password is not correct.", Support.Dialogs(2))

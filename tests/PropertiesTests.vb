@@ -17,8 +17,8 @@ Public Class PropertiesTests
                 Case TypeOf ctl Is CheckBox, TypeOf ctl Is RadioButton : strValues &= ctl.Name & "=" & ctl.Checked & ";"
                 Case TypeOf ctl Is ComboBox : strValues &= ctl.Name & "=" & ctl.SelectedIndex & ";"
                 Case TypeOf ctl Is NumericUpDown, TypeOf ctl Is TrackBar : strValues &= ctl.Name & "=" & ctl.Value & ";"
+                Case Else : strValues &= Values(ctl)
             End Select
-            strValues &= Values(ctl)
         Next
         Return strValues
     End Function
@@ -33,8 +33,8 @@ Public Class PropertiesTests
                 Case TypeOf ctl Is ComboBox : ctl.SelectedIndex = (ctl.SelectedIndex + 1) Mod ctl.Items.Count
                 Case TypeOf ctl Is NumericUpDown : ctl.Value += 1
                 Case TypeOf ctl Is TrackBar : ctl.Value = 2
+                Case Else : Change(ctl)
             End Select
-            Change(ctl)
         Next
     End Sub
 
@@ -48,7 +48,8 @@ Public Class PropertiesTests
                                                   strSaved = Values(frmProps)
                                                   frmProps.AcceptButton.PerformClick()
                                               End Sub)
-                             DirectCast(frmAdd, NortaRex.frmAdd).cmdContinue.PerformClick()
+                             ' Posted, since the dialog timer doesn't tick again until this handler returns.
+                             frmAdd.BeginInvoke(New MethodInvoker(AddressOf DirectCast(frmAdd, NortaRex.frmAdd).cmdContinue.PerformClick))
                          End Sub)
         Support.StartMain().mnuMainConnectionsAddConnection.PerformClick()
         Return strSaved
@@ -91,6 +92,7 @@ Public Class PropertiesTests
                          End Sub)
         NortaRex.modGlobal.intKey = CInt(Support.Scalar("SELECT ID FROM Connections WHERE Type='RDP';"))
         frmProps.Show()
+        frmProps.tabRDP.SelectedTab = frmProps.pagAdvanced
         frmProps.cmdTSGateway.PerformClick()
         frmProps.cmdSave.PerformClick()
         Assert.Equal(NortaRex.modFunctions.Encrypt("txtTSGWPassword", strKey), Support.Scalar("SELECT TSGWPassword FROM Connections WHERE Type='RDP';"))
@@ -101,6 +103,7 @@ Public Class PropertiesTests
                          End Sub)
         frmProps = NortaRex.My.MyProject.Forms.frmRDPProperties
         frmProps.Show()
+        frmProps.tabRDP.SelectedTab = frmProps.pagAdvanced
         frmProps.cmdTSGateway.PerformClick()
         frmProps.Dispose()
         Assert.Equal(strSet, strShown)
@@ -138,9 +141,12 @@ Public Class PropertiesTests
                              Dim txtPassword As TextBox = DirectCast(frmLogin, NortaRex.frmLogin).txtPassword
                              txtPassword.Text = "wrong"
                              Support.OnDialog(Sub(frmMsg) frmMsg.DialogResult = DialogResult.OK)
-                             frmLogin.AcceptButton.PerformClick()
-                             txtPassword.Text = "master"
-                             frmLogin.AcceptButton.PerformClick()
+                             ' Posted, since the dialog timer doesn't tick again until this handler returns.
+                             frmLogin.BeginInvoke(New MethodInvoker(Sub()
+                                                                        frmLogin.AcceptButton.PerformClick()
+                                                                        txtPassword.Text = "master"
+                                                                        frmLogin.AcceptButton.PerformClick()
+                                                                    End Sub))
                          End Sub)
         Dim frmMain As NortaRex.frmMain = Support.StartMain()
         Assert.Equal("BrimeRen Remote Desktops - Exclamation:|The Master Password is not correct.", Support.Dialogs(1))

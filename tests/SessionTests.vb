@@ -122,9 +122,11 @@ Public Class SessionTests
     <Fact>
     Public Sub VncTabHasTheDesktopSizeAndTheMenuKeys()
         Support.FreshDatabase()
-        Dim intPort = Port(Listener())
+        Dim lsnFree = Listener()
+        Dim intPort = Port(lsnFree)
+        lsnFree.Stop()
         Dim strKeys As String = IO.Path.GetTempFileName()
-        Dim prcVNC = Process.Start("x11vnc", "-display " & Environment.GetEnvironmentVariable("DISPLAY") & " -localhost -rfbport " & intPort & " -forever -shared -quiet -pipeinput ""cat > " & strKeys & """")
+        Dim prcVNC = Process.Start("x11vnc", "-display " & Environment.GetEnvironmentVariable("DISPLAY") & " -localhost -rfbport " & intPort & " -forever -shared -nopw -quiet -pipeinput ""cat > " & strKeys & """")
         Try
             Dim strID = Add("VNC", "Screen", "VNCPort=" & intPort)
             Dim frm = Support.StartMain()
@@ -292,7 +294,7 @@ Public Class SessionTests
                                  If intControl = colControls.Count Then Exit For
                                  colControls.AddRange(colControls(intControl).Controls.Cast(Of Control))
                              Next
-                             colControls.OfType(Of ComboBox).First().Text = strFile
+                             colControls.OfType(Of ComboBox).First(Function(c) c.Text = "Server.rdp").Text = strFile
                              colControls.OfType(Of Button).First(Function(b) b.Text.Contains("Save")).PerformClick()
                          End Sub)
         Click(frm, strID, frm.ctxRDPExport)

@@ -12,6 +12,8 @@ Public Class frmLogin
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         If Encrypt(txtPassword.Text, "!r3m0t3@") = My.Settings.MasterPassword Then
             bolLoggedIn = True
+            ' Closing first ends ShowDialog normally; under Mono a bare Dispose leaves the form below disabled.
+            Me.Close()
             Me.Dispose()
         Else
             ' The form stays open for another try.

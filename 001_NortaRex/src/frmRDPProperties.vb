@@ -192,6 +192,8 @@ Public Class frmRDPProperties
             sqlCommand.ExecuteNonQuery()
             cnnDB.Close()
             refreshConnections()
+            ' Closing first ends ShowDialog normally; under Mono a bare Dispose leaves the form below disabled.
+            Me.Close()
             Me.Dispose()
         End If
     End Sub

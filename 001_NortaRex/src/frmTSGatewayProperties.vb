@@ -157,6 +157,8 @@ Public Class frmTSGatewayProperties
             frmRDPProperties.intUseCredentials = 0
         End If
 
+        ' Closing first ends ShowDialog normally; under Mono a bare Dispose leaves frmRDPProperties disabled.
+        Me.Close()
         Me.Dispose()
     End Sub
 End Class

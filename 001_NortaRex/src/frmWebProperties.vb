@@ -138,6 +138,8 @@ Public Class frmWebProperties
             sqlCommand.ExecuteNonQuery()
             cnnDB.Close()
             refreshConnections()
+            ' Closing first ends ShowDialog normally; under Mono a bare Dispose leaves the form below disabled.
+            Me.Close()
             Me.Dispose()
         End If
     End Sub
