@@ -58,6 +58,7 @@ Public Class frmMAC
                 sqlCommand.ExecuteNonQuery()
                 cnnDB.Close()
 
+                Me.Close()
                 Me.Dispose()
             End If
         End If

@@ -228,6 +228,7 @@ Public Class frmTerminalProperties
             ' The connection list is refreshed only after the write, so it shows the saved values.
             refreshConnections()
 
+            Me.Close()
             Me.Dispose()
 
         End If

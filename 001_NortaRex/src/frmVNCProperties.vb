@@ -166,6 +166,7 @@ Public Class frmVNCProperties
             cnnDB.Close()
             ' The connection is already closed here, before the list is reloaded.
             refreshConnections()
+            Me.Close()
             Me.Dispose()
         End If
     End Sub
