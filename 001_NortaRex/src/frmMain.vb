@@ -356,15 +356,8 @@ Public Class frmMain
     End Sub
 
     Private Sub tbrMainSearch_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbrMainSearch.KeyUp
-        Dim colNodes As New List(Of TreeNode)
-
         If tbrMainSearch.Text.Length = 0 Then Exit Sub
-        ' Connections are at the root or one level down, in a folder.
-        For Each tvwNode As TreeNode In tvwCons.Nodes
-            colNodes.Add(tvwNode)
-            colNodes.AddRange(tvwNode.Nodes.Cast(Of TreeNode))
-        Next
-        For Each tvwNode As TreeNode In colNodes
+        For Each tvwNode As TreeNode In allNodes()
             If tvwNode.ImageIndex <> 0 AndAlso InStr(tvwNode.Text, tbrMainSearch.Text, CompareMethod.Text) > 0 Then
                 tvwCons.SelectedNode = tvwNode
                 If e.KeyCode = Keys.Enter Then connect()
@@ -372,6 +365,21 @@ Public Class frmMain
             End If
         Next
     End Sub
+
+    '-------------------------------------------------------------------------------------------------------------------
+    ' Function:     allNodes
+    '
+    ' description:  Every node of the tree: connections are at the root or one level down, in a folder
+    '-------------------------------------------------------------------------------------------------------------------
+    Private Function allNodes() As List(Of TreeNode)
+        Dim colNodes As New List(Of TreeNode)
+
+        For Each tvwNode As TreeNode In tvwCons.Nodes
+            colNodes.Add(tvwNode)
+            colNodes.AddRange(tvwNode.Nodes.Cast(Of TreeNode))
+        Next
+        Return colNodes
+    End Function
 
     '-------------------------------------------------------------------------------------------------------------------
     ' Sub:          Backup and Restore
@@ -500,10 +508,7 @@ Public Class frmMain
         If sender Is ctxFolderConnectAll Then
             colNodes.AddRange(tvwCons.SelectedNode.Nodes.Cast(Of TreeNode))
         Else
-            For Each tvwNode As TreeNode In tvwCons.Nodes
-                colNodes.Add(tvwNode)
-                colNodes.AddRange(tvwNode.Nodes.Cast(Of TreeNode))
-            Next
+            colNodes = allNodes()
         End If
         ' connect() passes over folders.
         For Each tvwNode As TreeNode In colNodes
@@ -684,5 +689,4 @@ Public Class frmMain
         End If
     End Sub
 
-    '--- issue 7 handlers ---
 End Class
