@@ -286,6 +286,25 @@ Public Class MainTests
         Assert.False(frm.mnuMainToolsAlgnTop.Checked)
     End Sub
 
+    ' Issue 12: a setting that was only read is saved on exit with its value, so the next start reads its default.
+    <Fact>
+    Public Sub SettingsSavedOnExitReadBackTheirDefaults()
+        With NortaRex.My.MySettings.Default
+            Assert.True(.RequirePing)
+            For Each value As Configuration.SettingsPropertyValue In .PropertyValues
+                value.SerializedValue = Nothing ' as a first start finds them: in no user.config yet
+            Next
+            .TabAlignment = 2
+            .Save()
+            .Reload()
+            Assert.Equal("255.255.255.255", .WoLAddress)
+            Assert.Equal("https://example.com/", .Website)
+            Assert.Equal(1, .Pings)
+            Assert.True(.RequirePing)
+            Assert.Equal(2, .TabAlignment)
+        End With
+    End Sub
+
     <Fact>
     Public Sub ExitClosesTheWindowWhichReopensWhereItWas()
         Dim frm = Support.StartMain()
@@ -323,12 +342,13 @@ Public Class MainTests
 
     <Fact>
     Public Sub WebsiteOpensTheAddressOfTheSetting()
-        Dim strSite As String = IO.Path.Combine(IO.Path.GetDirectoryName(Support.DatabasePath), "site.sh")
-        IO.File.WriteAllText(strSite, "#!/bin/sh" & vbLf & "touch ""$0.opened""" & vbLf)
-        Process.Start("chmod", "+x """ & strSite & """").WaitForExit()
-        NortaRex.My.MySettings.Default.Website = strSite
+        Dim strOpener As String = IO.Path.Combine(IO.Path.GetDirectoryName(Support.DatabasePath), "xdg-open")
+        IO.File.WriteAllText(strOpener, "#!/bin/sh" & vbLf & "echo ""$1"" > ""$0.opened""" & vbLf)
+        Process.Start("chmod", "+x """ & strOpener & """").WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", IO.Path.GetDirectoryName(strOpener) & IO.Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
         Support.StartMain().mnuMainHelpWebsite.PerformClick()
-        Assert.True(WaitFor(Function() IO.File.Exists(strSite & ".opened")))
+        Assert.True(WaitFor(Function() IO.File.Exists(strOpener & ".opened")))
+        Assert.Equal(NortaRex.My.MySettings.Default.Website & vbLf, IO.File.ReadAllText(strOpener & ".opened"))
     End Sub
 
     <Fact>

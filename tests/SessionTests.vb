@@ -171,6 +171,27 @@ Public Class SessionTests
         End Try
     End Sub
 
+    ' Issue 14: a VNC tab that closes itself after the error takes only its own tab with it.
+    <Fact>
+    Public Sub VncToClosedPortClosesItsTabAndMainGoesOn()
+        Support.FreshDatabase()
+        Dim lsnFree = Listener()
+        Dim strID = Add("VNC", "Nobody", "VNCPort=" & Port(lsnFree))
+        lsnFree.Stop()
+        Dim strWeb = Add("HTTP", "Intranet")
+        Dim frm = Support.StartMain()
+
+        Click(frm, strWeb, frm.ctxWebConnect)
+        Support.OnDialog(Sub(f) f.Close())
+        Click(frm, strID, frm.ctxVNCConnect)
+        Assert.True(WaitFor(Function() Support.Dialogs.Count = 1 AndAlso frm.tabSess.TabCount = 1))
+        Support.Pump(300)
+        Assert.StartsWith("BrimeRen Remote Desktops - Critical:|Error connecting to '127.0.0.1'.", Support.Dialogs(0))
+        Assert.Equal(strWeb, frm.tabSess.SelectedTab.Name)
+        Click(frm, strWeb, frm.ctxWebConnect)
+        Assert.Equal(2, frm.tabSess.TabCount)
+    End Sub
+
     <Fact>
     Public Sub WebTabOpensTheUrl()
         Support.FreshDatabase()
@@ -278,6 +299,19 @@ Public Class SessionTests
                          End Sub)
         frm.ToolStripMenuItem24.PerformClick()
         Assert.Equal(1L, Support.Scalar("SELECT ConnectOnStart FROM Connections WHERE ID=" & strID))
+    End Sub
+
+    ' Issue 14: a cancelled login leaves the tree empty and opens nothing on start.
+    <Fact>
+    Public Sub CancelledLoginOpensNothingOnStart()
+        Support.FreshDatabase()
+        Add("HTTP", "Intranet", "ConnectOnStart=1")
+        NortaRex.My.MySettings.Default.MasterPassword = NortaRex.modFunctions.Encrypt("master", "!r3m0t3@")
+        Support.OnDialog(Sub(f) f.CancelButton.PerformClick())
+        Dim frm = Support.StartMain()
+        Support.Pump(300)
+        Assert.Equal(0, frm.tvwCons.Nodes.Count)
+        Assert.Equal(0, frm.tabSess.TabCount)
     End Sub
 
     <Fact>

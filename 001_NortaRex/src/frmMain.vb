@@ -15,7 +15,8 @@ Public Class frmMain
     ' Sub:          Form object Load
     '
     ' description:  Restores the last position, size, toolbar, ping and tab alignment settings, checks for the
-    '               master password and the RDP client, loads the tree and starts the connect on start timer
+    '               master password and the RDP client, loads the tree and starts the connect on start timer unless the
+    '               login was cancelled
     '-------------------------------------------------------------------------------------------------------------------
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -40,7 +41,7 @@ Public Class frmMain
         End Try
 
         refreshConnections()
-        tmrStart.Enabled = True
+        tmrStart.Enabled = bolLoggedIn Or Not bolUseMasterPassword
     End Sub
 
     '-------------------------------------------------------------------------------------------------------------------
@@ -453,7 +454,11 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuMainHelpWebsite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMainHelpWebsite.Click
-        Process.Start(My.Settings.Website)
+        Try
+            Process.Start(My.Settings.Website)
+        Catch ex As System.ComponentModel.Win32Exception
+            Process.Start("xdg-open", My.Settings.Website)
+        End Try
     End Sub
 
     '-------------------------------------------------------------------------------------------------------------------

@@ -71,10 +71,12 @@ Partial Public Class frmVNC
     Private Sub tmrClose_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrClose.Tick
         tmrClose.Enabled = False
 
-        If Me.Parent IsNot Nothing Then
-            Me.Parent.Dispose()
-        End If
+        ' This form goes first, so that the focus leaves its vncControl while the tab still stands.
+        Dim ctlParent As Control = Me.Parent
         Me.Dispose()
+        If ctlParent IsNot Nothing Then
+            ctlParent.Dispose()
+        End If
     End Sub
 
     Private Sub tmrConnect_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrConnect.Tick
