@@ -443,7 +443,7 @@ Public Class frmMain
 
     '-------------------------------------------------------------------------------------------------------------------
     ' Sub:          Help: Index and Release Notes show the plain text files beside the program; Website opens the
-    '               address kept in My.Settings.Website
+    '               address kept in My.Settings.Website, with xdg-open where Process.Start cannot open it (Mono)
     '-------------------------------------------------------------------------------------------------------------------
     Private Sub mnuMainIndex_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMainIndex.Click, tbrMainHelp.Click
         MsgBox(IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "Help.txt")), MsgBoxStyle.Information, "BrimeRen Remote Desktops - Help")

@@ -214,7 +214,6 @@ Partial Class frmMain
         Me.cboFolders.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboFolders.FormattingEnabled = True
         Me.cboFolders.IntegralHeight = False
-        Me.cboFolders.ItemHeight = 13
         Me.cboFolders.Location = New System.Drawing.Point(10, 44)
         Me.cboFolders.Name = "cboFolders"
         Me.cboFolders.Size = New System.Drawing.Size(270, 21)
