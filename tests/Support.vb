@@ -1,3 +1,5 @@
+<Assembly: CloseForms>
+
 ''' <summary>
 ''' What every test needs: a fresh Connections database made from the shipped schema, NortaRex's frmMain
 ''' started as My.Application starts it, and answers to the modal dialogs the code opens.
@@ -15,9 +17,6 @@ Public Module Support
     End Property
 
     Public Sub FreshDatabase()
-        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-            frm.Dispose()
-        Next
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", IO.Path.Combine(IO.Path.GetTempPath(), "nortarex-" & Guid.NewGuid().ToString("N")))
         IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(DatabasePath))
         Sql(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Connections.sql")))
@@ -84,3 +83,17 @@ Public Module Support
         handler(frmDialog)
     End Sub
 End Module
+
+''' <summary>
+''' Disposes the forms each test leaves open, so that the next test starts with none and none is left to be
+''' finalized when the test domain unloads (Mono's ToolStripTextBox finalizer then throws and ends the run).
+''' </summary>
+Public Class CloseFormsAttribute
+    Inherits Xunit.Sdk.BeforeAfterTestAttribute
+
+    Public Overrides Sub After(ByVal methodUnderTest As Reflection.MethodInfo)
+        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+            frm.Dispose()
+        Next
+    End Sub
+End Class
