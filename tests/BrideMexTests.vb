@@ -64,7 +64,8 @@ Public Class BrideMexTests
         ' "L6GSvdm/J80=" is "S3cret!" encrypted as 1.1.0.1 did (key "1234!@#$", BrideMex's Decrypt IV).
         MakeOldDatabase("INSERT INTO TreeView VALUES ('folder', 'Old folder', '', '', '', '', '', 0, 0, 0, 0, 0, 0, 0); " & _
                         "INSERT INTO TreeView VALUES ('system', 'dc01', 'Domain controller', '127.0.0.1', 'admin', 'L6GSvdm/J80=', 'CORP', 3390, 1, 0, 1, 0, 0, 1); " & _
-                        "INSERT INTO TreeView VALUES ('system', 'web01', '', 'localhost', 'web', '', '', 3389, 0, 2, 0, 1, 1, 0);")
+                        "INSERT INTO TreeView VALUES ('system', 'web01', '', 'localhost', 'web', '', '', 3389, 0, 2, 0, 1, 1, 0); " & _
+                        "INSERT INTO TreeView VALUES ('system', 'nul01', NULL, 'host', 'x', 'garbage', '', 3389, 0, 0, 0, 0, 0, 0);")
         frmWizard.Show()
         frmWizard.rab1101.Checked = True
         NextClick()
@@ -74,11 +75,13 @@ Public Class BrideMexTests
         frmWizard.cboFolders.SelectedIndex = 1
         FinishClick()
 
-        Assert.Equal("BrimeRen Remote Desktops Import Wizard - Information:|Imported 2 connections", Support.Dialogs.Single())
-        Assert.Equal(2L, Support.Scalar("SELECT COUNT(*) FROM Connections WHERE Type='RDP' AND Parent_ID=" & intFolder & ";"))
+        Assert.Equal("BrimeRen Remote Desktops Import Wizard - Information:|Imported 3 connections", Support.Dialogs.Single())
+        Assert.Equal(3L, Support.Scalar("SELECT COUNT(*) FROM Connections WHERE Type='RDP' AND Parent_ID=" & intFolder & ";"))
         Assert.Equal("127.0.0.1|admin|CORP|3390", Support.Scalar("SELECT Computer || '|' || UserName || '|' || Domain || '|' || RDPPort FROM Connections WHERE Name='dc01';"))
         Assert.Equal("S3cret!", NortaRex.modFunctions.Decrypt(Support.Scalar("SELECT Password FROM Connections WHERE Name='dc01';"), "!r3m0t3@"))
         Assert.Equal("", Support.Scalar("SELECT Password FROM Connections WHERE Name='web01';"))
+        ' Issue 20: a NULL description comes in empty, and a password that can't be decrypted as none.
+        Assert.Equal("|", Support.Scalar("SELECT Description || '|' || Password FROM Connections WHERE Name='nul01';"))
     End Sub
 
     <Fact>

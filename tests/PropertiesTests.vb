@@ -109,6 +109,13 @@ Public Class PropertiesTests
         Assert.Equal(strSet, strShown)
     End Sub
 
+    ' Issue 19: a stored password that is no cipher text opens as an empty box, not as an error's text.
+    <Fact>
+    Public Sub UnreadablePasswordOpensAsNone()
+        Support.Sql("INSERT INTO Connections (Type, Name, Computer, Password) VALUES ('Terminal', 'Shell', 'host', 'garbage');")
+        Assert.Contains("txtPassword=;", Reopen(New NortaRex.frmTerminalProperties, "Terminal"))
+    End Sub
+
     <Fact>
     Public Sub RDPConnectionWithoutComputerIsNotSaved()
         Support.StartMain()

@@ -102,6 +102,33 @@ Public Class SessionTests
         lsnRdp.Stop()
     End Sub
 
+    ' Issue 19: a session whose row is gone leaves the shared connection closed; the terminal closes, starting no PuTTY.
+    <Fact>
+    Public Sub SessionOfAMissingRowLeavesTheDatabaseClosed()
+        Support.FreshDatabase()
+        Dim frmHost As New Form
+        frmHost.Show()
+        Dim frmTerminal As New NortaRex.frmTerminal
+        ' Mono hands an error of a Load to Application.ThreadException.
+        Dim hdlError As Threading.ThreadExceptionEventHandler = Sub(o, ev) Support.Dialogs.Add(ev.Exception.Message)
+        AddHandler Application.ThreadException, hdlError
+        Support.OnDialog(Sub(f) f.Close())
+        Try
+            For Each frmSession As Form In {New NortaRex.frmRDP, New NortaRex.frmVNC, frmTerminal}
+                frmSession.Name = "99"
+                frmSession.TopLevel = False
+                frmHost.Controls.Add(frmSession)
+                frmSession.Show()
+                Assert.Equal(ConnectionState.Closed, NortaRex.modGlobal.cnnDB.State)
+            Next
+        Finally
+            RemoveHandler Application.ThreadException, hdlError
+        End Try
+        Assert.True(WaitFor(Function() frmTerminal.IsDisposed))
+        Assert.Null(Field(frmTerminal, "p"))
+        Assert.Equal(3, Support.Dialogs.Count)
+    End Sub
+
     <Fact>
     Public Sub TerminalTabStartsPuTTYWithItsCommandLine()
         Support.FreshDatabase()

@@ -11,4 +11,13 @@ Public Class StartTests
         Assert.Equal("Box", nodFolder.Nodes("3").Text)
         frm.Close()
     End Sub
+
+    ' Issue 19: a row that fails to load (its folder is gone) leaves the shared connection closed.
+    <Fact> Public Sub ARowThatFailsToLoadLeavesTheDatabaseClosed()
+        FreshDatabase()
+        StartMain()
+        Sql("INSERT INTO Connections (Type, Name, Computer, Parent_ID) VALUES ('VNC', 'Box', '127.0.0.1', 99);")
+        Assert.ThrowsAny(Of Exception)(Sub() NortaRex.modFunctions.refreshConnections())
+        Assert.Equal(ConnectionState.Closed, NortaRex.modGlobal.cnnDB.State)
+    End Sub
 End Class

@@ -33,35 +33,38 @@ Public Class frmConnectOnStart
             sqlCommand.Connection = cnnDB
             sqlReader = sqlCommand.ExecuteReader
 
-            While sqlReader.Read()
-                ' The indexes 0 to 3 follow the image order set in the designer: Connection, http,
-                ' vncviewer, TerminalClient.
-                Select Case sqlReader.Item("Type")
-                    Case "RDP"
-                        intImage = 0
-                    Case "HTTP"
-                        intImage = 1
-                    Case "VNC"
-                        intImage = 2
-                    Case "Terminal"
-                        intImage = 3
-                End Select
-                ' The ID becomes the item's key (Name). cmdSave reads it back as the @id of each
-                ' UPDATE, so the two must stay in step.
-                With lvwConnect.Items.Add(sqlReader.Item("ID"), sqlReader.Item("Name"), intImage)        ' Populate with Adddress name
-                    .ToolTipText = sqlReader.Item("Description")                       ' Add Description to Tooltip
-                    ' A NULL ConnectOnStart leaves the item unchecked. The null test stays ahead
-                    ' of the comparison with 1.
-                    If IsDBNull(sqlReader.Item("ConnectOnStart")) = False Then
-                        If sqlReader.Item("ConnectOnStart") = 1 Then
-                            .Checked = True
+            Try
+                While sqlReader.Read()
+                    ' The indexes 0 to 3 follow the image order set in the designer: Connection, http,
+                    ' vncviewer, TerminalClient.
+                    Select Case sqlReader.Item("Type")
+                        Case "RDP"
+                            intImage = 0
+                        Case "HTTP"
+                            intImage = 1
+                        Case "VNC"
+                            intImage = 2
+                        Case "Terminal"
+                            intImage = 3
+                    End Select
+                    ' The ID becomes the item's key (Name). cmdSave reads it back as the @id of each
+                    ' UPDATE, so the two must stay in step.
+                    With lvwConnect.Items.Add(sqlReader.Item("ID"), sqlReader.Item("Name"), intImage)        ' Populate with Adddress name
+                        .ToolTipText = sqlReader.Item("Description")                       ' Add Description to Tooltip
+                        ' A NULL ConnectOnStart leaves the item unchecked. The null test stays ahead
+                        ' of the comparison with 1.
+                        If IsDBNull(sqlReader.Item("ConnectOnStart")) = False Then
+                            If sqlReader.Item("ConnectOnStart") = 1 Then
+                                .Checked = True
+                            End If
                         End If
-                    End If
-                End With
-            End While
-
-            sqlReader.Close()
-            cnnDB.Close()
+                    End With
+                End While
+            Finally
+                ' An error in a row leaves neither the reader nor the shared connection open.
+                sqlReader.Close()
+                cnnDB.Close()
+            End Try
         Else
             ' When openDatabase does not return True, the dialog closes without listing anything.
             Me.Close()

@@ -9,203 +9,204 @@ Public Class frmRDP
         rdpControl.AdvancedSettings2.GrabFocusOnConnect = True
         If openDatabase() Then
 
-            ' Me.Name must hold the numeric ID of a Connections row, or CInt throws.
-            sqlCommand = New SqlCeCommand("Select * FROM Connections WHERE ID=" & CInt(Me.Name) & ";")
-            sqlCommand.Connection = cnnDB
-            sqlReader = sqlCommand.ExecuteReader()
-            sqlReader.Read()
+            Try
+                ' Me.Name must hold the numeric ID of a Connections row, or CInt throws.
+                sqlCommand = New SqlCeCommand("Select * FROM Connections WHERE ID=" & CInt(Me.Name) & ";")
+                sqlCommand.Connection = cnnDB
+                sqlReader = sqlCommand.ExecuteReader()
+                sqlReader.Read()
 
-            ' ip address or computer name.
-            rdpControl.Server = sqlReader("Computer")
-            rdpControl.ConnectingText = "Connecting to " & sqlReader("Computer")
+                ' ip address or computer name.
+                rdpControl.Server = sqlReader("Computer")
+                rdpControl.ConnectingText = "Connecting to " & sqlReader("Computer")
 
-            ' username
-            rdpControl.UserName = sqlReader("UserName")
+                ' username
+                rdpControl.UserName = sqlReader("UserName")
 
-            ' password
-            If Len(sqlReader("Password")) > 0 Then
-                ' An empty stored password skips Decrypt and leaves ClearTextPassword untouched.
-                rdpControl.AdvancedSettings2.ClearTextPassword = Decrypt(sqlReader("Password"), "!r3m0t3@")
-            End If
+                ' password
+                If Len(sqlReader("Password")) > 0 Then
+                    ' An empty stored password skips Decrypt and leaves ClearTextPassword untouched.
+                    rdpControl.AdvancedSettings2.ClearTextPassword = Decrypt(sqlReader("Password"), "!r3m0t3@")
+                End If
 
-            ' domain
-            rdpControl.Domain = sqlReader("Domain")
+                ' domain
+                rdpControl.Domain = sqlReader("Domain")
 
-            ' Port (duh)
-            rdpControl.AdvancedSettings2.RDPPort = sqlReader("RDPPort")
-            ' Connect as administrator
-            If Not bolSession AndAlso (sqlReader("Console") = 1 Or bolOverrideConsole) Then
-                rdpControl.AdvancedSettings7.ConnectToAdministerServer = True
-                bolOverrideConsole = False
-            End If
-            bolSession = False ' reset
+                ' Port (duh)
+                rdpControl.AdvancedSettings2.RDPPort = sqlReader("RDPPort")
+                ' Connect as administrator
+                If Not bolSession AndAlso (sqlReader("Console") = 1 Or bolOverrideConsole) Then
+                    rdpControl.AdvancedSettings7.ConnectToAdministerServer = True
+                    bolOverrideConsole = False
+                End If
+                bolSession = False ' reset
 
 
-            ' Any stored value outside 0 to 4 leaves the control's own color depth in place.
-            Select Case sqlReader("ColorDepth")
-                Case 0
-                    rdpControl.ColorDepth = 8
-                Case 1
-                    rdpControl.ColorDepth = 15
-                Case 2
-                    rdpControl.ColorDepth = 16
-                Case 3
-                    rdpControl.ColorDepth = 24
-                Case 4
-                    rdpControl.ColorDepth = 32
-            End Select
+                ' Any stored value outside 0 to 4 leaves the control's own color depth in place.
+                Select Case sqlReader("ColorDepth")
+                    Case 0
+                        rdpControl.ColorDepth = 8
+                    Case 1
+                        rdpControl.ColorDepth = 15
+                    Case 2
+                        rdpControl.ColorDepth = 16
+                    Case 3
+                        rdpControl.ColorDepth = 24
+                    Case 4
+                        rdpControl.ColorDepth = 32
+                End Select
 
-            ' sound playback
-            rdpControl.AdvancedSettings6.AudioRedirectionMode = CUInt(sqlReader("Sound"))
-            intKeyboardHookMode = sqlReader("KeyCombinations")
-            ' KeyboardHookMode 0 keeps key combinations local, 1 sends them to the remote
-            ' computer, and 2 sends them only in full screen. When the host window is maximized,
-            ' mode 2 is raised to 1 so the key combinations still reach the remote computer.
-            If TypeOf Me.Parent Is Form Then
-                Dim frmMine As Form = New frmDetached
-                frmMine = Me.Parent
+                ' sound playback
+                rdpControl.AdvancedSettings6.AudioRedirectionMode = CUInt(sqlReader("Sound"))
+                intKeyboardHookMode = sqlReader("KeyCombinations")
+                ' KeyboardHookMode 0 keeps key combinations local, 1 sends them to the remote
+                ' computer, and 2 sends them only in full screen. When the host window is maximized,
+                ' mode 2 is raised to 1 so the key combinations still reach the remote computer.
+                If TypeOf Me.Parent Is Form Then
+                    Dim frmMine As Form = New frmDetached
+                    frmMine = Me.Parent
 
-                If frmMine.WindowState = FormWindowState.Maximized Then
-                    If intKeyboardHookMode = 2 Or intKeyboardHookMode = 1 Then
-                        rdpControl.SecuredSettings2.KeyboardHookMode = 1
+                    If frmMine.WindowState = FormWindowState.Maximized Then
+                        If intKeyboardHookMode = 2 Or intKeyboardHookMode = 1 Then
+                            rdpControl.SecuredSettings2.KeyboardHookMode = 1
+                        Else
+                            rdpControl.SecuredSettings2.KeyboardHookMode = 0
+                        End If
                     Else
-                        rdpControl.SecuredSettings2.KeyboardHookMode = 0
+                        rdpControl.SecuredSettings2.KeyboardHookMode = intKeyboardHookMode
                     End If
                 Else
                     rdpControl.SecuredSettings2.KeyboardHookMode = intKeyboardHookMode
                 End If
-            Else
-                rdpControl.SecuredSettings2.KeyboardHookMode = intKeyboardHookMode
-            End If
-            ' printers
-            If sqlReader("Printers") = 1 Then
-                rdpControl.AdvancedSettings2.RedirectPrinters = True
-            Else
-                rdpControl.AdvancedSettings2.RedirectPrinters = False
-            End If
+                ' printers
+                If sqlReader("Printers") = 1 Then
+                    rdpControl.AdvancedSettings2.RedirectPrinters = True
+                Else
+                    rdpControl.AdvancedSettings2.RedirectPrinters = False
+                End If
 
-            ' clipboard
-            If sqlReader("Clipboard") = 0 Then
-                ' Clipboard and PnP redirection are only ever changed in one direction, so the
-                ' other value keeps the control's default.
-                rdpControl.AdvancedSettings6.RedirectClipboard = False
-            End If
+                ' clipboard
+                If sqlReader("Clipboard") = 0 Then
+                    ' Clipboard and PnP redirection are only ever changed in one direction, so the
+                    ' other value keeps the control's default.
+                    rdpControl.AdvancedSettings6.RedirectClipboard = False
+                End If
 
-            ' smart card
-            If sqlReader("SmartCards") = 1 Then
-                rdpControl.AdvancedSettings2.RedirectSmartCards = True
-            Else
-                rdpControl.AdvancedSettings2.RedirectSmartCards = False
-            End If
+                ' smart card
+                If sqlReader("SmartCards") = 1 Then
+                    rdpControl.AdvancedSettings2.RedirectSmartCards = True
+                Else
+                    rdpControl.AdvancedSettings2.RedirectSmartCards = False
+                End If
 
-            ' ports
-            If sqlReader("SerialPorts") = 1 Then
-                rdpControl.AdvancedSettings2.RedirectPorts = True
-            Else
-                rdpControl.AdvancedSettings2.RedirectPorts = False
-            End If
+                ' ports
+                If sqlReader("SerialPorts") = 1 Then
+                    rdpControl.AdvancedSettings2.RedirectPorts = True
+                Else
+                    rdpControl.AdvancedSettings2.RedirectPorts = False
+                End If
 
-            ' drives
-            If sqlReader("DiskDrives") = 1 Then
-                rdpControl.AdvancedSettings2.RedirectDrives = True
-            Else
-                rdpControl.AdvancedSettings2.RedirectDrives = False
-            End If
+                ' drives
+                If sqlReader("DiskDrives") = 1 Then
+                    rdpControl.AdvancedSettings2.RedirectDrives = True
+                Else
+                    rdpControl.AdvancedSettings2.RedirectDrives = False
+                End If
 
-            ' plug and play
-            If sqlReader("PnPDevices") = 1 Then
-                rdpControl.AdvancedSettings6.RedirectDevices = True
-            End If
+                ' plug and play
+                If sqlReader("PnPDevices") = 1 Then
+                    rdpControl.AdvancedSettings6.RedirectDevices = True
+                End If
 
-            ' run program
-            If sqlReader("RemoteProgram") = 1 Then
-                rdpControl.SecuredSettings.StartProgram = sqlReader("Executable")
-                rdpControl.SecuredSettings.WorkDir = sqlReader("StartIn")
-            End If
+                ' run program
+                If sqlReader("RemoteProgram") = 1 Then
+                    rdpControl.SecuredSettings.StartProgram = sqlReader("Executable")
+                    rdpControl.SecuredSettings.WorkDir = sqlReader("StartIn")
+                End If
 
-            ' bitmap
-            Dim bmap As Integer = 0
+                ' bitmap
+                Dim bmap As Integer = 0
 
-            If sqlReader("DesktopBackground") = 0 Then
-                ' Each "disable" flag is set when its feature is 0 and each "enable" flag when it
-                ' is 1. For example, no background (1) plus no themes (8) plus font smoothing
-                ' (&H80) gives 137.
-                bmap = CInt(bmap) + 1
-            End If
-            If sqlReader("FontSmoothing") = 1 Then
-                bmap = CInt(bmap) + &H80
-            End If
-            If sqlReader("DesktopComposition") = 1 Then
-                bmap = CInt(bmap) + &H100
-            End If
-            If sqlReader("ShowContentsOnDrag") = 0 Then
-                bmap = CInt(bmap) + 2
-            End If
-            If sqlReader("MenuAnimation") = 0 Then
-                bmap = CInt(bmap) + 4
-            End If
-            If sqlReader("Themes") = 0 Then
-                bmap = CInt(bmap) + 8
-            End If
-            rdpControl.AdvancedSettings2.PerformanceFlags = bmap
+                If sqlReader("DesktopBackground") = 0 Then
+                    ' Each "disable" flag is set when its feature is 0 and each "enable" flag when it
+                    ' is 1. For example, no background (1) plus no themes (8) plus font smoothing
+                    ' (&H80) gives 137.
+                    bmap = CInt(bmap) + 1
+                End If
+                If sqlReader("FontSmoothing") = 1 Then
+                    bmap = CInt(bmap) + &H80
+                End If
+                If sqlReader("DesktopComposition") = 1 Then
+                    bmap = CInt(bmap) + &H100
+                End If
+                If sqlReader("ShowContentsOnDrag") = 0 Then
+                    bmap = CInt(bmap) + 2
+                End If
+                If sqlReader("MenuAnimation") = 0 Then
+                    bmap = CInt(bmap) + 4
+                End If
+                If sqlReader("Themes") = 0 Then
+                    bmap = CInt(bmap) + 8
+                End If
+                rdpControl.AdvancedSettings2.PerformanceFlags = bmap
 
-            ' persistence
-            rdpControl.AdvancedSettings.BitmapPeristence = sqlReader("BitMapCaching")
-            If sqlReader("AutoReconnect") = 0 Then
-                rdpControl.AdvancedSettings3.EnableAutoReconnect = False
-            Else
-                rdpControl.AdvancedSettings3.EnableAutoReconnect = True
-            End If
+                ' persistence
+                rdpControl.AdvancedSettings.BitmapPeristence = sqlReader("BitMapCaching")
+                If sqlReader("AutoReconnect") = 0 Then
+                    rdpControl.AdvancedSettings3.EnableAutoReconnect = False
+                Else
+                    rdpControl.AdvancedSettings3.EnableAutoReconnect = True
+                End If
 
-            'Server AuthenticationLevel
-            rdpControl.AdvancedSettings5.AuthenticationLevel = sqlReader("Security")
+                'Server AuthenticationLevel
+                rdpControl.AdvancedSettings5.AuthenticationLevel = sqlReader("Security")
 
-            'Gateway support
-            If rdpControl.TransportSettings.GatewayIsSupported = 1 Then
-                ' Rows 0 and 2 differ only in GatewayProfileUsageMethod. A BypassLocal or Logon
-                ' value outside the listed cases leaves that setting unchanged.
-                Select Case sqlReader("TSGateway")
-                    Case 0
-                        rdpControl.TransportSettings.GatewayHostname = ""
-                        rdpControl.TransportSettings.GatewayUsageMethod = 4
-                        rdpControl.TransportSettings.GatewayCredsSource = 4
-                        rdpControl.TransportSettings.GatewayProfileUsageMethod = 0
-                        rdpControl.TransportSettings2.GatewayCredSharing = 1
-                    Case 1
-                        rdpControl.TransportSettings.GatewayHostname = sqlReader("ServerName")
-                        Select Case sqlReader("BypassLocal")
-                            Case 0
-                                rdpControl.TransportSettings.GatewayUsageMethod = 1
-                            Case 1
-                                rdpControl.TransportSettings.GatewayUsageMethod = 2
-                        End Select
-                        Select Case sqlReader("Logon")
-                            Case 0
-                                rdpControl.TransportSettings.GatewayCredsSource = 4
-                            Case 1
-                                rdpControl.TransportSettings.GatewayCredsSource = 0
-                            Case 2
-                                rdpControl.TransportSettings.GatewayCredsSource = 1
-                        End Select
-                        rdpControl.TransportSettings.GatewayProfileUsageMethod = 1
-                        rdpControl.TransportSettings2.GatewayCredSharing = sqlReader("TSGWUseCredentials")
-                        rdpControl.TransportSettings2.GatewayUsername = sqlReader("TSGWUserName")
-                        rdpControl.TransportSettings2.GatewayPassword = Decrypt(sqlReader("TSGWPassword"), "!r3m0t3@")
-                        rdpControl.TransportSettings2.GatewayDomain = sqlReader("TSGWDomain")
-                    Case 2
-                        rdpControl.TransportSettings.GatewayHostname = ""
-                        rdpControl.TransportSettings.GatewayUsageMethod = 4
-                        rdpControl.TransportSettings.GatewayCredsSource = 4
-                        rdpControl.TransportSettings.GatewayProfileUsageMethod = 1
-                        rdpControl.TransportSettings2.GatewayCredSharing = 1
-                End Select
-            End If
-
-
-            ' close up shop
-            sqlReader.Close()
-            ' The reader is closed before the connection it uses.
-            cnnDB.Close()
+                'Gateway support
+                If rdpControl.TransportSettings.GatewayIsSupported = 1 Then
+                    ' Rows 0 and 2 differ only in GatewayProfileUsageMethod. A BypassLocal or Logon
+                    ' value outside the listed cases leaves that setting unchanged.
+                    Select Case sqlReader("TSGateway")
+                        Case 0
+                            rdpControl.TransportSettings.GatewayHostname = ""
+                            rdpControl.TransportSettings.GatewayUsageMethod = 4
+                            rdpControl.TransportSettings.GatewayCredsSource = 4
+                            rdpControl.TransportSettings.GatewayProfileUsageMethod = 0
+                            rdpControl.TransportSettings2.GatewayCredSharing = 1
+                        Case 1
+                            rdpControl.TransportSettings.GatewayHostname = sqlReader("ServerName")
+                            Select Case sqlReader("BypassLocal")
+                                Case 0
+                                    rdpControl.TransportSettings.GatewayUsageMethod = 1
+                                Case 1
+                                    rdpControl.TransportSettings.GatewayUsageMethod = 2
+                            End Select
+                            Select Case sqlReader("Logon")
+                                Case 0
+                                    rdpControl.TransportSettings.GatewayCredsSource = 4
+                                Case 1
+                                    rdpControl.TransportSettings.GatewayCredsSource = 0
+                                Case 2
+                                    rdpControl.TransportSettings.GatewayCredsSource = 1
+                            End Select
+                            rdpControl.TransportSettings.GatewayProfileUsageMethod = 1
+                            rdpControl.TransportSettings2.GatewayCredSharing = sqlReader("TSGWUseCredentials")
+                            rdpControl.TransportSettings2.GatewayUsername = sqlReader("TSGWUserName")
+                            rdpControl.TransportSettings2.GatewayPassword = Decrypt(sqlReader("TSGWPassword"), "!r3m0t3@")
+                            rdpControl.TransportSettings2.GatewayDomain = sqlReader("TSGWDomain")
+                        Case 2
+                            rdpControl.TransportSettings.GatewayHostname = ""
+                            rdpControl.TransportSettings.GatewayUsageMethod = 4
+                            rdpControl.TransportSettings.GatewayCredsSource = 4
+                            rdpControl.TransportSettings.GatewayProfileUsageMethod = 1
+                            rdpControl.TransportSettings2.GatewayCredSharing = 1
+                    End Select
+                End If
+            Finally
+                ' close up shop
+                sqlReader.Close()
+                ' The reader is closed before the connection it uses.
+                cnnDB.Close()
+            End Try
         Else
             ' no database, no reason to go on!
             frmMain.Cursor = Cursors.Default
@@ -267,6 +268,7 @@ Public Class frmRDP
     Public Function disconnectSession() As Boolean
         Try
             rdpControl.Disconnect()
+            Return True
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -15,10 +15,10 @@ Public Class frmTerminal
     Private Declare Function FindWindow Lib "user32.dll" Alias "FindWindow" (ByVal lpClassName As String, ByVal lpWindowName As String) As IntPtr
     Private Declare Function SetParent Lib "user32.dll" Alias "SetParent" (ByVal hWndChild As IntPtr, ByVal hWndNewParent As IntPtr) As Long
     Private Declare Function GetWindowLong Lib "user32.dll" Alias "GetWindowLongA" (ByVal hwnd As IntPtr, ByVal nIndex As Integer) As Long
-    Private Declare Function SetWindowLongPtr Lib "user32.dll" Alias "SetWindowLongA" (ByVal hwnd As IntPtr, ByVal nIndex As Integer, ByVal dwNewLong As Long) As Long
+    Private Declare Function SetWindowLongPtr Lib "user32.dll" Alias "SetWindowLongA" (ByVal hwnd As IntPtr, ByVal nIndex As Integer, ByVal dwNewLong As Integer) As Integer
     Private Declare Function SetWindowPos Lib "user32.dll" Alias "SetWindowPos" (ByVal hwnd As IntPtr, ByVal hWndInsertAfter As Long, ByVal x As Long, ByVal y As Long, ByVal cx As Long, ByVal cy As Long, ByVal wFlags As Long) As Long
     Private Declare Function MoveWindow Lib "user32.dll" Alias "MoveWindow" (ByVal hwnd As IntPtr, ByVal x As Integer, ByVal y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal repaint As Boolean) As Boolean
-    Private Declare Function PostMessage Lib "user32" Alias "PostMessageA" (ByVal hwnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Long, ByVal lParam As Long) As Boolean
+    Private Declare Function PostMessage Lib "user32" Alias "PostMessageA" (ByVal hwnd As IntPtr, ByVal Msg As Integer, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As Boolean
     Private Declare Auto Function SetForegroundWindow Lib "user32.dll" (ByVal hWnd As IntPtr) As Long
 
     Private GWL_STYLE As Integer = -16
@@ -49,15 +49,14 @@ Public Class frmTerminal
                 Exit Sub
             End If
 
-            ' CInt throws if Name is not numeric. The Catch below only shows the message, and
-            ' tmrConnect still starts.
+            ' CInt throws if Name is not numeric. The Catch below shows the message and closes
+            ' the form without starting tmrConnect.
             sqlCommand = New SqlCeCommand("Select * FROM Connections " _
                                           & "WHERE ID=" & (CInt(Me.Name)) & ";")
             sqlCommand.Connection = cnnDB
             sqlReader = sqlCommand.ExecuteReader()
 
-            ' If no row matches, the Item reads below throw into the Catch, leaving the connection
-            ' fields empty.
+            ' If no row matches, the Item reads below throw into the Catch.
             sqlReader.Read()
 
             strHost = sqlReader.Item("Computer")
@@ -98,7 +97,12 @@ Public Class frmTerminal
 
         Catch ex As Exception
             MsgBox(ex.Message)
-
+            tmrClose.Enabled = True
+            Exit Sub
+        Finally
+            ' An error in the row leaves neither the reader nor the shared connection open.
+            sqlReader.Close()
+            cnnDB.Close()
         End Try
 
         'start the timer to launch process
@@ -158,7 +162,7 @@ Public Class frmTerminal
             appWin = p.MainWindowHandle
         Catch ex
             MsgBox(ex.Message)
-            Me.Parent.Dispose()
+            If Not Me.Parent Is Nothing Then Me.Parent.Dispose()
             Me.Dispose()
             Exit Sub
         End Try
@@ -195,7 +199,7 @@ Public Class frmTerminal
         If (appWin.Equals(IntPtr.Zero)) Then
         Else
             'if closing this windows, we must also close the host/bash shell
-            PostMessage(appWin, WM_CLOSE, 0, 0)
+            PostMessage(appWin, WM_CLOSE, IntPtr.Zero, IntPtr.Zero)
 
             ' Gives PuTTY a moment to handle WM_CLOSE before this window is gone.
             Thread.Sleep(100)

@@ -20,25 +20,27 @@ Partial Public Class frmVNC
 
     Private Sub frmVNC_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If openDatabase() Then
-            ' Me.Name must be the numeric Connections ID. CInt throws on anything else, and only a
-            ' plain integer is put into the query text.
-            sqlCommand = New System.Data.SqlServerCe.SqlCeCommand("Select Computer, Password, VNCPort FROM Connections WHERE ID=" & CStr(CInt(Me.Name)) & ";")
-            sqlCommand.Connection = cnnDB
-            sqlReader = sqlCommand.ExecuteReader
-            sqlReader.Read()
+            Try
+                ' Me.Name must be the numeric Connections ID. CInt throws on anything else, and only a
+                ' plain integer is put into the query text.
+                sqlCommand = New System.Data.SqlServerCe.SqlCeCommand("Select Computer, Password, VNCPort FROM Connections WHERE ID=" & CStr(CInt(Me.Name)) & ";")
+                sqlCommand.Connection = cnnDB
+                sqlReader = sqlCommand.ExecuteReader
+                sqlReader.Read()
 
-            strComputer = sqlReader.Item("Computer")
+                strComputer = sqlReader.Item("Computer")
 
-            If Len(sqlReader.Item("Password")) > 0 Then
-                strPassword = Decrypt(sqlReader.Item("Password"), "!r3m0t3@")
-                ' GetPassword is hooked only when a stored password exists.
-                Me.vncControl.GetPassword = AddressOf returnVNCPassword
-            End If
+                If Len(sqlReader.Item("Password")) > 0 Then
+                    strPassword = Decrypt(sqlReader.Item("Password"), "!r3m0t3@")
+                    ' GetPassword is hooked only when a stored password exists.
+                    Me.vncControl.GetPassword = AddressOf returnVNCPassword
+                End If
 
-            Me.vncControl.VncPort = sqlReader.Item("VNCPort")
-
-            sqlReader.Close()
-            cnnDB.Close()
+                Me.vncControl.VncPort = sqlReader.Item("VNCPort")
+            Finally
+                sqlReader.Close()
+                cnnDB.Close()
+            End Try
         Else
             frmMain.Cursor = Cursors.Default
             Me.vncControl.Dispose()
@@ -103,6 +105,7 @@ Partial Public Class frmVNC
 
         Try
             Me.vncControl.Disconnect()
+            Return True
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -27,50 +27,56 @@ Module modFunctions
             If bolLoggedIn = False Then Exit Function
         End If
         If openDatabase() Then
-            Dim tvwNode As TreeNode = Nothing
-            Dim tvwNodeParentD As TreeNode = Nothing
-            sqlCommand = New SqlServerCe.SqlCeCommand("SELECT ID, Name, Description FROM Connections WHERE Type='Folder' ORDER BY Name ASC;")
-            sqlCommand.Connection = cnnDB
-            sqlReader = sqlCommand.ExecuteReader()
-            Do While sqlReader.Read
-                tvwNode = frmMain.tvwCons.Nodes.Add(sqlReader("ID"), sqlReader("Name"))
-                tvwNode.ToolTipText = sqlReader("Description")
-                tvwNode.ImageIndex = 0
-                tvwNode.SelectedImageIndex = 0
-                tvwNode.ContextMenuStrip = frmMain.ctxFolder
-            Loop
-            sqlReader.Close()
-            sqlCommand = New SqlServerCe.SqlCeCommand("SELECT ID, Type, Name, Description, Parent_ID FROM Connections WHERE (Type <> 'Folder') and (Type <> 'Defaults') ORDER BY Name ASC;")
-            sqlCommand.Connection = cnnDB
-            sqlReader = sqlCommand.ExecuteReader()
-            Do While sqlReader.Read
-                If sqlReader("Parent_ID") = 0 Then
+            Try
+                Dim tvwNode As TreeNode = Nothing
+                Dim tvwNodeParentD As TreeNode = Nothing
+                sqlCommand = New SqlServerCe.SqlCeCommand("SELECT ID, Name, Description FROM Connections WHERE Type='Folder' ORDER BY Name ASC;")
+                sqlCommand.Connection = cnnDB
+                sqlReader = sqlCommand.ExecuteReader()
+                Do While sqlReader.Read
                     tvwNode = frmMain.tvwCons.Nodes.Add(sqlReader("ID"), sqlReader("Name"))
-                Else
-                    tvwNodeParentD = frmMain.tvwCons.Nodes(sqlReader("Parent_ID").ToString)
-                    tvwNode = tvwNodeParentD.Nodes.Add(sqlReader("ID"), sqlReader("Name"))
-                End If
-                tvwNode.ToolTipText = sqlReader("Description")
-                Select Case sqlReader("Type")
-                    Case "RDP"
-                        tvwNode.ImageIndex = 1
-                        tvwNode.SelectedImageIndex = 1
-                        tvwNode.ContextMenuStrip = frmMain.ctxRDP
-                    Case "HTTP"
-                        tvwNode.ImageIndex = 2
-                        tvwNode.SelectedImageIndex = 2
-                        tvwNode.ContextMenuStrip = frmMain.ctxWeb
-                    Case "VNC"
-                        tvwNode.ImageIndex = 3
-                        tvwNode.SelectedImageIndex = 3
-                        tvwNode.ContextMenuStrip = frmMain.ctxVNC
-                    Case "Terminal"
-                        tvwNode.ImageIndex = 4
-                        tvwNode.SelectedImageIndex = 4
-                        tvwNode.ContextMenuStrip = frmMain.ctxTerminal
-                End Select
-            Loop
-            sqlReader.Close()
+                    tvwNode.ToolTipText = sqlReader("Description")
+                    tvwNode.ImageIndex = 0
+                    tvwNode.SelectedImageIndex = 0
+                    tvwNode.ContextMenuStrip = frmMain.ctxFolder
+                Loop
+                sqlReader.Close()
+                sqlCommand = New SqlServerCe.SqlCeCommand("SELECT ID, Type, Name, Description, Parent_ID FROM Connections WHERE (Type <> 'Folder') and (Type <> 'Defaults') ORDER BY Name ASC;")
+                sqlCommand.Connection = cnnDB
+                sqlReader = sqlCommand.ExecuteReader()
+                Do While sqlReader.Read
+                    If sqlReader("Parent_ID") = 0 Then
+                        tvwNode = frmMain.tvwCons.Nodes.Add(sqlReader("ID"), sqlReader("Name"))
+                    Else
+                        tvwNodeParentD = frmMain.tvwCons.Nodes(sqlReader("Parent_ID").ToString)
+                        tvwNode = tvwNodeParentD.Nodes.Add(sqlReader("ID"), sqlReader("Name"))
+                    End If
+                    tvwNode.ToolTipText = sqlReader("Description")
+                    Select Case sqlReader("Type")
+                        Case "RDP"
+                            tvwNode.ImageIndex = 1
+                            tvwNode.SelectedImageIndex = 1
+                            tvwNode.ContextMenuStrip = frmMain.ctxRDP
+                        Case "HTTP"
+                            tvwNode.ImageIndex = 2
+                            tvwNode.SelectedImageIndex = 2
+                            tvwNode.ContextMenuStrip = frmMain.ctxWeb
+                        Case "VNC"
+                            tvwNode.ImageIndex = 3
+                            tvwNode.SelectedImageIndex = 3
+                            tvwNode.ContextMenuStrip = frmMain.ctxVNC
+                        Case "Terminal"
+                            tvwNode.ImageIndex = 4
+                            tvwNode.SelectedImageIndex = 4
+                            tvwNode.ContextMenuStrip = frmMain.ctxTerminal
+                    End Select
+                Loop
+                sqlReader.Close()
+            Finally
+                ' An error in a row leaves neither the reader nor the shared connection open.
+                sqlReader.Close()
+                cnnDB.Close()
+            End Try
         Else
             Return False
         End If
@@ -146,9 +152,10 @@ Module modFunctions
                         ipAds = System.Net.Dns.GetHostAddresses(sqlReader("Computer"))
                         Dim macAddr(6) As Byte
                         Dim macAddrLen As Integer = macAddr.Length
-                        SendARP(ipAds(0).Address, 0, macAddr, macAddrLen)
-                        Dim TmpMac As String = BitConverter.ToString(macAddr, 0, macAddrLen)
-                        mac = TmpMac
+                        If SendARP(BitConverter.ToInt32(ipAds(0).GetAddressBytes(), 0), 0, macAddr, macAddrLen) = 0 Then
+                            Dim TmpMac As String = BitConverter.ToString(macAddr, 0, macAddrLen)
+                            mac = TmpMac
+                        End If
                     Catch ex As Exception
 
                     End Try
@@ -298,7 +305,7 @@ Module modFunctions
             cryptStream.FlushFinalBlock()
             Return Convert.ToBase64String(memStream.ToArray())
         Catch ex As Exception
-            Return ex.Message
+            Throw
         End Try
     End Function
 
@@ -321,7 +328,7 @@ Module modFunctions
             Dim encoding As System.Text.Encoding = System.Text.Encoding.UTF8
             Return encoding.GetString(memStream.ToArray())
         Catch ex As Exception
-            Return ex.Message
+            Return String.Empty
         End Try
     End Function
 

@@ -53,20 +53,21 @@ Public Class modWoL
         Dim j As Integer
         Dim c As Integer
 
-        Dim client As New UdpClient()
+        Using client As New UdpClient()
 
-        WakeUpConect(client)
-        Dim packet As Byte() = GetPacket()
-        For i = 0 To 5
-            CreatePacketHeader(packet, i)
-        Next
-
-        For c = 1 To 16
-            For j = 0 To 5
-                WakeUpPacketBuild(mac, packet, c, j)
+            WakeUpConect(client)
+            Dim packet As Byte() = GetPacket()
+            For i = 0 To 5
+                CreatePacketHeader(packet, i)
             Next
-            j = 0
-        Next
-        SubmitWOLPacket(client, packet)
+
+            For c = 1 To 16
+                For j = 0 To 5
+                    WakeUpPacketBuild(mac, packet, c, j)
+                Next
+                j = 0
+            Next
+            SubmitWOLPacket(client, packet)
+        End Using
     End Sub
 End Class

@@ -121,6 +121,7 @@ Public Class frmMain
                             MsgBox("Selected Remote Desktops 1.1.0.1 Database has no connections.", MsgBoxStyle.Information, "BrimeRen Remote Desktops Import Wizard - Information:")
                             rst.Close()
                             cnnOldDB.Close()
+                            cnnDB.Close()
                             Me.Close()
                             Exit Sub
                         Else
@@ -181,8 +182,8 @@ Public Class frmMain
                                                                 "1, 7, 2, @Sound, 2, @Printers, 1, @SmartCards, @SerialPorts, @DiskDrives, " & _
                                                                 "0, 0, '', '', 1, 1, 1, 1, 1, 1, 1, 1, 2, 0, '', 0, 1, '', '', " & _
                                                                 "@Parent_ID, 3, '', 1);")
-                                sqlCommand.Parameters.AddWithValue("@Name", CStr(.Fields("name").Value))
-                                sqlCommand.Parameters.AddWithValue("@Description", CStr(.Fields("description").Value))
+                                sqlCommand.Parameters.AddWithValue("@Name", .Fields("name").Value.ToString)
+                                sqlCommand.Parameters.AddWithValue("@Description", .Fields("description").Value.ToString)
                                 sqlCommand.Parameters.AddWithValue("@Computer", .Fields("address").Value)
                                 sqlCommand.Parameters.AddWithValue("@UserName", .Fields("user").Value)
                                 sqlCommand.Parameters.AddWithValue("@Password", strPassword)
@@ -273,7 +274,8 @@ Public Class frmMain
                             intPort = PUTTy.GetValue("PortNumber")
                             strProtocol = PUTTy.GetValue("Protocol")
                             PUTTy.Close()
-                            ' Convert protocol to terminal type
+                            ' Convert protocol to terminal type; a protocol not listed gets 0 (telnet)
+                            intType = 0
                             Select Case strProtocol
                                 Case "telnet"
                                     intType = 0

@@ -43,7 +43,7 @@ Module modFunctions
             cs.FlushFinalBlock()
             Encrypt = Convert.ToBase64String(ms.ToArray())
         Catch ex As Exception
-            Encrypt = ex.Message
+            Throw
         End Try
     End Function
     Public Function Decrypt(ByVal strText As String, ByVal sDecrKey As String) As String
@@ -61,7 +61,7 @@ Module modFunctions
             Dim textEncoding As System.Text.Encoding = System.Text.Encoding.UTF8
             Decrypt = textEncoding.GetString(ms.ToArray())
         Catch ex As Exception
-            Decrypt = ex.Message
+            Decrypt = String.Empty
         End Try
     End Function
 End Module
