@@ -92,9 +92,6 @@ Public Class frmTerminal
                     strProtocol = "-raw"
             End Select
 
-            sqlReader.Close()
-            cnnDB.Close()
-
         Catch ex As Exception
             MsgBox(ex.Message)
             tmrClose.Enabled = True

@@ -71,16 +71,14 @@ Module modFunctions
                             tvwNode.ContextMenuStrip = frmMain.ctxTerminal
                     End Select
                 Loop
-                sqlReader.Close()
             Finally
                 ' An error in a row leaves neither the reader nor the shared connection open.
                 sqlReader.Close()
-                cnnDB.Close()
+                If cnnDB.State = ConnectionState.Open Then cnnDB.Close()
             End Try
         Else
             Return False
         End If
-        If cnnDB.State = ConnectionState.Open Then cnnDB.Close()
         If My.Settings.ExpandAll = True Then frmMain.tvwCons.ExpandAll()
         If tvwNodeSelected IsNot Nothing Then
             Dim tmpNode() As TreeNode = Nothing
