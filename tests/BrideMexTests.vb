@@ -1,6 +1,6 @@
 ''' <summary>
-''' Issue 9: BrideMex's two import jobs and its Previous, through its frmMain's pages on a fresh database;
-''' issue 2: the wizard closes itself when the database can't be opened.
+''' BrideMex's two import jobs and its Previous, through its frmMain's pages on a fresh database,
+''' and the wizard closing itself when the database can't be opened.
 ''' </summary>
 Public Class BrideMexTests
     Implements IDisposable
@@ -80,7 +80,7 @@ Public Class BrideMexTests
         Assert.Equal("127.0.0.1|admin|CORP|3390", Support.Scalar("SELECT Computer || '|' || UserName || '|' || Domain || '|' || RDPPort FROM Connections WHERE Name='dc01';"))
         Assert.Equal("S3cret!", NortaRex.modFunctions.Decrypt(Support.Scalar("SELECT Password FROM Connections WHERE Name='dc01';"), "!r3m0t3@"))
         Assert.Equal("", Support.Scalar("SELECT Password FROM Connections WHERE Name='web01';"))
-        ' Issue 20: a NULL description comes in empty, and a password that can't be decrypted as none.
+        ' A NULL description comes in empty, and a password that can't be decrypted as none.
         Assert.Equal("|", Support.Scalar("SELECT Description || '|' || Password FROM Connections WHERE Name='nul01';"))
     End Sub
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issues 6 and 8: frmMain's tree, the jobs that manage connections, and the File, Tools and Help menus, each through
+''' frmMain's tree, the jobs that manage connections, and the File, Tools and Help menus, each through
 ''' frmMain as My.Application starts it, on a fresh database.
 ''' </summary>
 Public Class MainTests
@@ -53,7 +53,7 @@ Public Class MainTests
         Return fncDone()
     End Function
 
-    '--- issue 6: the tree and the jobs that manage connections ---
+    '--- the tree and the jobs that manage connections ---
 
     <Fact>
     Public Sub AddFolderAddsAFolderAtTheRoot()
@@ -250,7 +250,7 @@ Public Class MainTests
         Assert.Equal(strID, frm.tabSess.SelectedTab.Name)
     End Sub
 
-    '--- issue 8: the File, Tools and Help menus ---
+    '--- the File, Tools and Help menus ---
 
     <Fact>
     Public Sub BackupThenRestoreGivesTheDatabaseBack()
@@ -286,7 +286,7 @@ Public Class MainTests
         Assert.False(frm.mnuMainToolsAlgnTop.Checked)
     End Sub
 
-    ' Issue 12: a setting that was only read is saved on exit with its value, so the next start reads its default.
+    ' A setting that was only read is saved on exit with its value, so the next start reads its default.
     <Fact>
     Public Sub SettingsSavedOnExitReadBackTheirDefaults()
         With NortaRex.My.MySettings.Default

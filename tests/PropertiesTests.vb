@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 5: frmRDPProperties, frmWebProperties and frmLogin, on a fresh database.
+''' frmRDPProperties, frmWebProperties and frmLogin, on a fresh database.
 ''' </summary>
 Public Class PropertiesTests
     Private Const strKey As String = "!r3m0t3@"
@@ -109,7 +109,7 @@ Public Class PropertiesTests
         Assert.Equal(strSet, strShown)
     End Sub
 
-    ' Issue 19: a stored password that is no cipher text opens as an empty box, not as an error's text.
+    ' A stored password that is no cipher text opens as an empty box, not as an error's text.
     <Fact>
     Public Sub UnreadablePasswordOpensAsNone()
         Support.Sql("INSERT INTO Connections (Type, Name, Computer, Password) VALUES ('Terminal', 'Shell', 'host', 'garbage');")

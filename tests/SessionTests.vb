@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 7: connecting, the session tabs, Wake-on-LAN, MAC and RDP export, each through frmMain on a fresh database.
+''' Connecting, the session tabs, Wake-on-LAN, MAC and RDP export, each through frmMain on a fresh database.
 ''' Every session goes to 127.0.0.1.
 ''' </summary>
 Public Class SessionTests
@@ -102,7 +102,7 @@ Public Class SessionTests
         lsnRdp.Stop()
     End Sub
 
-    ' Issue 19: a session whose row is gone leaves the shared connection closed; the terminal closes, starting no PuTTY.
+    ' A session whose row is gone leaves the shared connection closed; the terminal closes, starting no PuTTY.
     <Fact>
     Public Sub SessionOfAMissingRowLeavesTheDatabaseClosed()
         Support.FreshDatabase()
@@ -198,7 +198,7 @@ Public Class SessionTests
         End Try
     End Sub
 
-    ' Issue 14: a VNC tab that closes itself after the error takes only its own tab with it.
+    ' A VNC tab that closes itself after the error takes only its own tab with it.
     <Fact>
     Public Sub VncToClosedPortClosesItsTabAndMainGoesOn()
         Support.FreshDatabase()
@@ -328,7 +328,7 @@ Public Class SessionTests
         Assert.Equal(1L, Support.Scalar("SELECT ConnectOnStart FROM Connections WHERE ID=" & strID))
     End Sub
 
-    ' Issue 14: a cancelled login leaves the tree empty and opens nothing on start.
+    ' A cancelled login leaves the tree empty and opens nothing on start.
     <Fact>
     Public Sub CancelledLoginOpensNothingOnStart()
         Support.FreshDatabase()

@@ -12,7 +12,7 @@ Public Class StartTests
         frm.Close()
     End Sub
 
-    ' Issue 19: a row that fails to load (its folder is gone) leaves the shared connection closed.
+    ' A row that fails to load (its folder is gone) leaves the shared connection closed.
     <Fact> Public Sub ARowThatFailsToLoadLeavesTheDatabaseClosed()
         FreshDatabase()
         StartMain()
