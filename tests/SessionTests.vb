@@ -324,7 +324,7 @@ Public Class SessionTests
                              frmList.lvwConnect.Items(strID).Checked = True
                              frmList.cmdSave.PerformClick()
                          End Sub)
-        frm.ToolStripMenuItem24.PerformClick()
+        frm.mnuMainConnectionsStartup.PerformClick()
         Assert.Equal(1L, Support.Scalar("SELECT ConnectOnStart FROM Connections WHERE ID=" & strID))
     End Sub
 

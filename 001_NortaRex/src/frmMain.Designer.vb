@@ -26,7 +26,7 @@ Partial Class frmMain
     Friend WithEvents mnuMainConnectionsCollapse As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents mnuMainConnectionsProperties As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuMainConnectionsStartup As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem24 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents mnuMainConnectionsRefresh As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuMainHelp As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuMainIndex As System.Windows.Forms.ToolStripMenuItem
@@ -139,7 +139,7 @@ Partial Class frmMain
     Friend WithEvents ctxVNCFS As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tmrStart As System.Windows.Forms.Timer
     Friend WithEvents ToolStripMenuItem23 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents frmMainToolsMasterPassword As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMainToolsMasterPassword As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tbrMainBackup As System.Windows.Forms.ToolStripButton
     Friend WithEvents tbrMainRestore As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
@@ -194,5 +194,5 @@ Partial Class frmMain
     Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents tbrMainSearchLabel As System.Windows.Forms.ToolStripLabel
     Friend WithEvents tbrMainSearch As System.Windows.Forms.ToolStripTextBox
-    Friend WithEvents ToolStripMenuItem24 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMainConnectionsStartup As System.Windows.Forms.ToolStripMenuItem
 End Class

@@ -27,8 +27,8 @@ Partial Class frmMain
         Me.mnuMainConnectionsCollapse = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripSeparator()
         Me.mnuMainConnectionsConnectAll = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem24 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuMainConnectionsStartup = New System.Windows.Forms.ToolStripSeparator()
+        Me.mnuMainConnectionsStartup = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem24 = New System.Windows.Forms.ToolStripSeparator()
         Me.mnuMainConnectionsRefresh = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuMainTools = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuMainToolsToolbar = New System.Windows.Forms.ToolStripMenuItem()
@@ -45,7 +45,7 @@ Partial Class frmMain
         Me.mnuMainToolsDefaultsWeb = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuMainToolsDefaultsTerminal = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem23 = New System.Windows.Forms.ToolStripSeparator()
-        Me.frmMainToolsMasterPassword = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuMainToolsMasterPassword = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator12 = New System.Windows.Forms.ToolStripSeparator()
         Me.mnuMainToolsImportWizard = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuMainHelp = New System.Windows.Forms.ToolStripMenuItem()
@@ -257,7 +257,7 @@ Partial Class frmMain
         '
         'mnuMainConnections
         '
-        Me.mnuMainConnections.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuMainConnectionsSearch, Me.ToolStripSeparator17, Me.mnuMainConnectionsAddFolder, Me.mnuMainConnectionsAddConnection, Me.mnuMainConnectionsProperties, Me.ToolStripMenuItem1, Me.mnuMainConnectionsDelete, Me.ToolStripMenuItem2, Me.mnuMainConnectionsExpand, Me.mnuMainConnectionsCollapse, Me.ToolStripMenuItem3, Me.mnuMainConnectionsConnectAll, Me.ToolStripMenuItem24, Me.mnuMainConnectionsStartup, Me.mnuMainConnectionsRefresh})
+        Me.mnuMainConnections.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuMainConnectionsSearch, Me.ToolStripSeparator17, Me.mnuMainConnectionsAddFolder, Me.mnuMainConnectionsAddConnection, Me.mnuMainConnectionsProperties, Me.ToolStripMenuItem1, Me.mnuMainConnectionsDelete, Me.ToolStripMenuItem2, Me.mnuMainConnectionsExpand, Me.mnuMainConnectionsCollapse, Me.ToolStripMenuItem3, Me.mnuMainConnectionsConnectAll, Me.mnuMainConnectionsStartup, Me.ToolStripMenuItem24, Me.mnuMainConnectionsRefresh})
         Me.mnuMainConnections.Name = "mnuMainConnections"
         Me.mnuMainConnections.Size = New System.Drawing.Size(78, 20)
         Me.mnuMainConnections.Text = "&Connections"
@@ -343,17 +343,17 @@ Partial Class frmMain
         Me.mnuMainConnectionsConnectAll.Size = New System.Drawing.Size(264, 22)
         Me.mnuMainConnectionsConnectAll.Text = "Connect &to all Connections"
         '
-        'ToolStripMenuItem24
-        '
-        Me.ToolStripMenuItem24.Image = CType(resources.GetObject("ToolStripMenuItem24.Image"), System.Drawing.Image)
-        Me.ToolStripMenuItem24.Name = "ToolStripMenuItem24"
-        Me.ToolStripMenuItem24.Size = New System.Drawing.Size(264, 22)
-        Me.ToolStripMenuItem24.Text = "Connect on Start&up"
-        '
         'mnuMainConnectionsStartup
         '
+        Me.mnuMainConnectionsStartup.Image = CType(resources.GetObject("mnuMainConnectionsStartup.Image"), System.Drawing.Image)
         Me.mnuMainConnectionsStartup.Name = "mnuMainConnectionsStartup"
-        Me.mnuMainConnectionsStartup.Size = New System.Drawing.Size(261, 6)
+        Me.mnuMainConnectionsStartup.Size = New System.Drawing.Size(264, 22)
+        Me.mnuMainConnectionsStartup.Text = "Connect on Start&up"
+        '
+        'ToolStripMenuItem24
+        '
+        Me.ToolStripMenuItem24.Name = "ToolStripMenuItem24"
+        Me.ToolStripMenuItem24.Size = New System.Drawing.Size(261, 6)
         '
         'mnuMainConnectionsRefresh
         '
@@ -365,7 +365,7 @@ Partial Class frmMain
         '
         'mnuMainTools
         '
-        Me.mnuMainTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuMainToolsToolbar, Me.mnuMainToolsPing, Me.mnuMainToolsAlignment, Me.ToolStripSeparator2, Me.mnuMainToolsDefaults, Me.ToolStripMenuItem23, Me.frmMainToolsMasterPassword, Me.ToolStripSeparator12, Me.mnuMainToolsImportWizard})
+        Me.mnuMainTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuMainToolsToolbar, Me.mnuMainToolsPing, Me.mnuMainToolsAlignment, Me.ToolStripSeparator2, Me.mnuMainToolsDefaults, Me.ToolStripMenuItem23, Me.mnuMainToolsMasterPassword, Me.ToolStripSeparator12, Me.mnuMainToolsImportWizard})
         Me.mnuMainTools.Name = "mnuMainTools"
         Me.mnuMainTools.Size = New System.Drawing.Size(44, 20)
         Me.mnuMainTools.Text = "&Tools"
@@ -464,12 +464,12 @@ Partial Class frmMain
         Me.ToolStripMenuItem23.Name = "ToolStripMenuItem23"
         Me.ToolStripMenuItem23.Size = New System.Drawing.Size(164, 6)
         '
-        'frmMainToolsMasterPassword
+        'mnuMainToolsMasterPassword
         '
-        Me.frmMainToolsMasterPassword.Image = CType(resources.GetObject("frmMainToolsMasterPassword.Image"), System.Drawing.Image)
-        Me.frmMainToolsMasterPassword.Name = "frmMainToolsMasterPassword"
-        Me.frmMainToolsMasterPassword.Size = New System.Drawing.Size(167, 22)
-        Me.frmMainToolsMasterPassword.Text = "Master &Password"
+        Me.mnuMainToolsMasterPassword.Image = CType(resources.GetObject("mnuMainToolsMasterPassword.Image"), System.Drawing.Image)
+        Me.mnuMainToolsMasterPassword.Name = "mnuMainToolsMasterPassword"
+        Me.mnuMainToolsMasterPassword.Size = New System.Drawing.Size(167, 22)
+        Me.mnuMainToolsMasterPassword.Text = "Master &Password"
         '
         'ToolStripSeparator12
         '

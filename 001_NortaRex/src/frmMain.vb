@@ -296,7 +296,7 @@ Public Class frmMain
     ' description:  Sets a new master password, typed twice, or clears it when left empty. It is stored encrypted
     '               in My.Settings.MasterPassword, which frmLogin checks
     '-------------------------------------------------------------------------------------------------------------------
-    Private Sub frmMainToolsMasterPassword_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles frmMainToolsMasterPassword.Click, tbrMainMaster.Click
+    Private Sub mnuMainToolsMasterPassword_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMainToolsMasterPassword.Click, tbrMainMaster.Click
         Dim frmPassword As New Form
         Dim lblPassword As New Label
         Dim txtPassword As New TextBox
@@ -522,7 +522,7 @@ Public Class frmMain
         Next
     End Sub
 
-    Private Sub ToolStripMenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem24.Click
+    Private Sub mnuMainConnectionsStartup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMainConnectionsStartup.Click
         frmConnectOnStart.ShowDialog()
     End Sub
 
