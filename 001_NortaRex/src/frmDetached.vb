@@ -71,23 +71,23 @@ Public Class frmDetached
 
         ' With bRevert False this returns the window's own copy of the system menu, which the
         ' AppendMenu calls below extend.
-        Dim ReturnVal As Integer = GetSystemMenu(Me.Handle.ToInt32, False)
+        Dim intSystemMenu As Integer = GetSystemMenu(Me.Handle.ToInt32, False)
 
         ' Add seperator and option
-        AppendMenu(ReturnVal, MF_SEPERATOR, 0, "")
+        AppendMenu(intSystemMenu, MF_SEPERATOR, 0, "")
         ' The IDs 1000 to 1004 given here are the values WndProc matches in WParam, so both places
         ' must change together.
-        AppendMenu(ReturnVal, 0, 1000, "(Re)Attach to BrimeRen Remote Desktops")
+        AppendMenu(intSystemMenu, 0, 1000, "(Re)Attach to BrimeRen Remote Desktops")
         ' The key and refresh items 1001 to 1004 are only added under this test. Their handlers
         ' cast Controls(0).Controls(0) to RemoteDesktop.
         If intImageIndex = 3 Then       ' VNC connection
             ' Add seperator and option
-            AppendMenu(ReturnVal, MF_SEPERATOR, 0, "")
-            AppendMenu(ReturnVal, 0, 1001, "Send Ctrl+Alt+Del")
-            AppendMenu(ReturnVal, 0, 1002, "Send Ctrl+Esc")
-            AppendMenu(ReturnVal, 0, 1003, "Send Alt+F4")
-            AppendMenu(ReturnVal, MF_SEPERATOR, 0, "")
-            AppendMenu(ReturnVal, 0, 1004, "Refresh Screen")
+            AppendMenu(intSystemMenu, MF_SEPERATOR, 0, "")
+            AppendMenu(intSystemMenu, 0, 1001, "Send Ctrl+Alt+Del")
+            AppendMenu(intSystemMenu, 0, 1002, "Send Ctrl+Esc")
+            AppendMenu(intSystemMenu, 0, 1003, "Send Alt+F4")
+            AppendMenu(intSystemMenu, MF_SEPERATOR, 0, "")
+            AppendMenu(intSystemMenu, 0, 1004, "Refresh Screen")
         End If
 
         ' We need to save this in Memory, because it's shared

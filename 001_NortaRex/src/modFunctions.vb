@@ -290,14 +290,14 @@ Module modFunctions
     End Function
 
     Public Function Encrypt(ByVal strText As String, ByVal strEncrKey As String) As String
-        Dim byKey() As Byte = {&H7C, &H2F, &H16, &H1B, &H99, &H82, &HF1, &HF2}
+        Dim IV() As Byte = {&H7C, &H2F, &H16, &H1B, &H99, &H82, &HF1, &HF2}
         Try
             Dim byteKey() As Byte = Text.Encoding.UTF8.GetBytes(Left(strEncrKey, 8))
             Dim byteData() As Byte = Text.Encoding.UTF8.GetBytes(strText)
 
             Dim transform As New System.Security.Cryptography.DESCryptoServiceProvider()
             Dim memStream As New System.IO.MemoryStream()
-            Dim cryptStream As New System.Security.Cryptography.CryptoStream(memStream, transform.CreateEncryptor(byteKey, byKey), System.Security.Cryptography.CryptoStreamMode.Write)
+            Dim cryptStream As New System.Security.Cryptography.CryptoStream(memStream, transform.CreateEncryptor(byteKey, IV), System.Security.Cryptography.CryptoStreamMode.Write)
 
             cryptStream.Write(byteData, 0, byteData.Length)
             cryptStream.FlushFinalBlock()
@@ -308,7 +308,7 @@ Module modFunctions
     End Function
 
     Public Function Decrypt(ByVal strText As String, ByVal sDecrKey As String) As String
-        Dim byKey() As Byte = {&H7C, &H2F, &H16, &H1B, &H99, &H82, &HF1, &HF2}
+        Dim IV() As Byte = {&H7C, &H2F, &H16, &H1B, &H99, &H82, &HF1, &HF2}
 
         Dim inputByteArray(strText.Length) As Byte
         Try
@@ -318,7 +318,7 @@ Module modFunctions
             inputByteArray = Convert.FromBase64String(strText)
 
             Dim memStream As New System.IO.MemoryStream()
-            Dim cryptoStream As New System.Security.Cryptography.CryptoStream(memStream, transform.CreateDecryptor(byteKey, byKey), System.Security.Cryptography.CryptoStreamMode.Write)
+            Dim cryptoStream As New System.Security.Cryptography.CryptoStream(memStream, transform.CreateDecryptor(byteKey, IV), System.Security.Cryptography.CryptoStreamMode.Write)
 
             cryptoStream.Write(inputByteArray, 0, inputByteArray.Length)
             cryptoStream.FlushFinalBlock()

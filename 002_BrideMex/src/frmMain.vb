@@ -268,12 +268,12 @@ Public Class frmMain
                             strConnectionName = lvwPuTTY.Items(r).Text
                             ' Get connection info
                             strPuttyConnection = Replace(strConnectionName, " ", "%20")
-                            Dim PUTTy As Microsoft.Win32.RegistryKey
-                            PUTTy = Registry.CurrentUser.OpenSubKey("Software\SimonTatham\PuTTY\Sessions\" & strPuttyConnection)
-                            strComputer = PUTTy.GetValue("HostName")
-                            intPort = PUTTy.GetValue("PortNumber")
-                            strProtocol = PUTTy.GetValue("Protocol")
-                            PUTTy.Close()
+                            Dim objSessionKey As Microsoft.Win32.RegistryKey
+                            objSessionKey = Registry.CurrentUser.OpenSubKey("Software\SimonTatham\PuTTY\Sessions\" & strPuttyConnection)
+                            strComputer = objSessionKey.GetValue("HostName")
+                            intPort = objSessionKey.GetValue("PortNumber")
+                            strProtocol = objSessionKey.GetValue("Protocol")
+                            objSessionKey.Close()
                             ' Convert protocol to terminal type; a protocol not listed gets 0 (telnet)
                             intType = 0
                             Select Case strProtocol
