@@ -63,8 +63,7 @@ Public Class frmRDP
                 ' computer, and 2 sends them only in full screen. When the host window is maximized,
                 ' mode 2 is raised to 1 so the key combinations still reach the remote computer.
                 If TypeOf Me.Parent Is Form Then
-                    Dim frmMine As Form = New frmDetached
-                    frmMine = Me.Parent
+                    Dim frmMine As Form = Me.Parent
 
                     If frmMine.WindowState = FormWindowState.Maximized Then
                         If intKeyboardHookMode = 2 Or intKeyboardHookMode = 1 Then
@@ -131,22 +130,22 @@ Public Class frmRDP
                     ' Each "disable" flag is set when its feature is 0 and each "enable" flag when it
                     ' is 1. For example, no background (1) plus no themes (8) plus font smoothing
                     ' (&H80) gives 137.
-                    bmap = CInt(bmap) + 1
+                    bmap = bmap + 1
                 End If
                 If sqlReader("FontSmoothing") = 1 Then
-                    bmap = CInt(bmap) + &H80
+                    bmap = bmap + &H80
                 End If
                 If sqlReader("DesktopComposition") = 1 Then
-                    bmap = CInt(bmap) + &H100
+                    bmap = bmap + &H100
                 End If
                 If sqlReader("ShowContentsOnDrag") = 0 Then
-                    bmap = CInt(bmap) + 2
+                    bmap = bmap + 2
                 End If
                 If sqlReader("MenuAnimation") = 0 Then
-                    bmap = CInt(bmap) + 4
+                    bmap = bmap + 4
                 End If
                 If sqlReader("Themes") = 0 Then
-                    bmap = CInt(bmap) + 8
+                    bmap = bmap + 8
                 End If
                 rdpControl.AdvancedSettings2.PerformanceFlags = bmap
 

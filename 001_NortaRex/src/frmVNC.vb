@@ -23,7 +23,7 @@ Partial Public Class frmVNC
             Try
                 ' Me.Name must be the numeric Connections ID. CInt throws on anything else, and only a
                 ' plain integer is put into the query text.
-                sqlCommand = New System.Data.SqlServerCe.SqlCeCommand("Select Computer, Password, VNCPort FROM Connections WHERE ID=" & CStr(CInt(Me.Name)) & ";")
+                sqlCommand = New System.Data.SqlServerCe.SqlCeCommand("Select Computer, Password, VNCPort FROM Connections WHERE ID=" & CInt(Me.Name) & ";")
                 sqlCommand.Connection = cnnDB
                 sqlReader = sqlCommand.ExecuteReader
                 sqlReader.Read()

@@ -9,8 +9,6 @@ Public Class frmVNCProperties
     End Sub
 
     Private Sub frmVNCProperties_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim strProtected As String
-        Dim intResolution As Integer
         If openDatabase() Then
             If bolDefaults Then
                 sqlCommand = New SqlServerCe.SqlCeCommand("SELECT Name, Description, Computer, Password, VNCPort, InTab, Resolution FROM Connections WHERE Type='Defaults';")
@@ -42,8 +40,7 @@ Public Class frmVNCProperties
             txtComputer.Text = sqlReader.Item("Computer")
             ' An empty stored password is left empty, because Save only encrypts a non-empty one.
             If Len(sqlReader.Item("Password")) > 0 Then
-                strProtected = Decrypt(sqlReader.Item("Password"), "!r3m0t3@")
-                txtPassword.Text = strProtected
+                txtPassword.Text = Decrypt(sqlReader.Item("Password"), "!r3m0t3@")
             End If
             nudVNCPort.Value = sqlReader.Item("VNCPort")
             ' InTab 0 means a floated window. Checking rabFloated raises rabInTab.CheckedChanged,
@@ -55,8 +52,7 @@ Public Class frmVNCProperties
             ' not raise Scroll, so the label is filled in here, and this table must match
             ' trbResolution_Scroll.
             trbResolution.Value = sqlReader.Item("Resolution")
-            intResolution = trbResolution.Value
-            Select Case intResolution
+            Select Case trbResolution.Value
                 Case 1
                     lblResolution.Text = "640 by 480 pixels"
                 Case 2
@@ -104,8 +100,7 @@ Public Class frmVNCProperties
     ''' Step 7 means full screen, and steps 1 to 6 grow from 640x480 to 2048x1536.
     ''' </summary>
     Private Sub trbResolution_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles trbResolution.Scroll
-        Dim intResolution As Integer = trbResolution.Value
-        Select Case intResolution
+        Select Case trbResolution.Value
             Case 1
                 lblResolution.Text = "640 by 480 pixels"
             Case 2

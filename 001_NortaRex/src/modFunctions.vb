@@ -151,8 +151,7 @@ Module modFunctions
                         Dim macAddr(6) As Byte
                         Dim macAddrLen As Integer = macAddr.Length
                         If SendARP(BitConverter.ToInt32(ipAds(0).GetAddressBytes(), 0), 0, macAddr, macAddrLen) = 0 Then
-                            Dim TmpMac As String = BitConverter.ToString(macAddr, 0, macAddrLen)
-                            mac = TmpMac
+                            mac = BitConverter.ToString(macAddr, 0, macAddrLen)
                         End If
                     Catch ex As Exception
 
@@ -323,8 +322,7 @@ Module modFunctions
             cryptoStream.Write(inputByteArray, 0, inputByteArray.Length)
             cryptoStream.FlushFinalBlock()
 
-            Dim encoding As System.Text.Encoding = System.Text.Encoding.UTF8
-            Return encoding.GetString(memStream.ToArray())
+            Return System.Text.Encoding.UTF8.GetString(memStream.ToArray())
         Catch ex As Exception
             Return String.Empty
         End Try

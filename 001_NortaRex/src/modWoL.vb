@@ -40,9 +40,7 @@ Public Class modWoL
     End Sub
 
     Private Shared Function MacConvert(ByVal MacToConvert) As Long
-        Dim MacDecimal As Long
-        MacDecimal = Long.Parse(MacToConvert, System.Globalization.NumberStyles.HexNumber)
-        Return MacDecimal
+        Return Long.Parse(MacToConvert, System.Globalization.NumberStyles.HexNumber)
     End Function
 
     Private Shared Sub CreatePacketHeader(ByVal packet() As Byte, ByVal i As Integer)

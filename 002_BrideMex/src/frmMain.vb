@@ -62,7 +62,6 @@ Public Class frmMain
 
                     Dim sessionName As String
                     Dim friendlyName As String
-                    Dim itmPutty As ListViewItem
 
                     ' Clearing first keeps a second visit to this page from listing sessions
                     ' twice.
@@ -74,7 +73,7 @@ Public Class frmMain
                         ' The built-in defaults entry is never offered for import (key names
                         ' ignore case; Mono's registry keeps them in lower case).
                         If StrComp(friendlyName, "Default Settings", CompareMethod.Text) <> 0 Then
-                            itmPutty = Me.lvwPuTTY.Items.Add(friendlyName)
+                            Me.lvwPuTTY.Items.Add(friendlyName)
                         End If
                     Next
 

@@ -58,8 +58,7 @@ Module modFunctions
             Dim cs As New CryptoStream(ms, des.CreateDecryptor(byKey, IV), CryptoStreamMode.Write)
             cs.Write(inputByteArray, 0, inputByteArray.Length)
             cs.FlushFinalBlock()
-            Dim textEncoding As System.Text.Encoding = System.Text.Encoding.UTF8
-            Decrypt = textEncoding.GetString(ms.ToArray())
+            Decrypt = System.Text.Encoding.UTF8.GetString(ms.ToArray())
         Catch ex As Exception
             Decrypt = String.Empty
         End Try
